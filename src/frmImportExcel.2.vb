@@ -1,0 +1,4 @@
+Partial Public Class frmImportExcel
+    Inherits System.Windows.Forms.Form
+
+End Class

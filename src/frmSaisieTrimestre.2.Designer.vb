@@ -1,0 +1,57 @@
+Partial Class frmSaisieTrimestre
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grpValeurs As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtMntFODEC As System.Windows.Forms.TextBox
+    Friend WithEvents txtTauxFODEC As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtMntHTVA As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtMntTVA As System.Windows.Forms.TextBox
+    Friend WithEvents txtTauxTVA As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtTauxDC As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnRechercheBenef As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tblLyPnlValeurs As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents dtpDateFacture As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpDateAutoris As System.Windows.Forms.DateTimePicker
+    Friend WithEvents picBénéficiaireError As System.Windows.Forms.PictureBox
+    Friend WithEvents txtBenefAdresse As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtBenefEtab As System.Windows.Forms.TextBox
+    Friend WithEvents grpDurée As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNumFact As System.Windows.Forms.TextBox
+    Friend WithEvents cmbBenefTVA As System.Windows.Forms.ComboBox
+    Friend WithEvents btnImportDonnées As System.Windows.Forms.Button
+    Friend WithEvents btnGénérerTexte As System.Windows.Forms.Button
+    Friend WithEvents btnAnnuler As System.Windows.Forms.Button
+    Friend WithEvents btnValider As System.Windows.Forms.Button
+    Friend WithEvents txtNumOrdre As System.Windows.Forms.TextBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SélectionnerToutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntxtGEditer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cntxtGSupprimer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuGrilleChèque As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cntxtGImprimer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntxtGAperçuChèque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbBenefCatégorie As System.Windows.Forms.ComboBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents dtgvDétails As System.Windows.Forms.DataGridView
+    Friend WithEvents tblLyPnlSaisies As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tblLyPnlDonnéeDurée As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents grpDonnées As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbBenefClef As System.Windows.Forms.ComboBox
+End Class
