@@ -1,0 +1,29 @@
+''' <summary>
+''' Fenêtre principale MDI : elle prépare le registre, le dossier de travail et la base de
+''' données, puis ouvre les fenêtres trimestrielles.
+''' </summary>
+Public Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    ' Fenêtre fille active (fixée par frmImportExcel_Activated).
+    Public ACTIVE_FORM As Form
+
+    Public Sub New()
+        Me.Text = "Déclaration des ventes en suspension"
+        Me.IsMdiContainer = True
+        Me.Size = New Size(1260, 1000)
+    End Sub
+
+    Private Sub frmPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If REGISTRE_VERIFIER_SI_LOCAL_CONTIENT_LES_CLEFS() Then REGISTRE_TRANSFERER_UNE_COPIE_DES_REGISTRES_AU_CURRENT_USER()
+        ' Dossier du journal d'import (JI.txt) et des modèles Excel.
+        Dim DOSSIER As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Quanelor Consult", "Quanelor Vte Susp")
+        IO.Directory.CreateDirectory(DOSSIER)
+        My.Settings.lblPathMDB = PATH_MDB_SELON_REGISTRE()
+        If My.Settings.lblPathMDB = "" Then
+            My.Settings.lblPathMDB = IO.Path.Combine(DOSSIER, "ZalneTra.db")
+            ENREGISTRER_PATH_REGISTRE(My.Settings.lblPathMDB)
+        End If
+    End Sub
+
+End Class
