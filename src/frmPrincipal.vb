@@ -24,6 +24,7 @@ Public Class frmPrincipal
             My.Settings.lblPathMDB = IO.Path.Combine(DOSSIER, "ZalneTra.db")
             ENREGISTRER_PATH_REGISTRE(My.Settings.lblPathMDB)
         End If
+        CREER_BASE_SI_ABSENTE(My.Settings.lblPathMDB)
     End Sub
 
 End Class

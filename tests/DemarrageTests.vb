@@ -38,7 +38,7 @@ Public Class DemarrageTests
 
     <Test>
     Public Sub UnCheminDejaEnregistreEstGarde()
-        Dim chemin = IO.Path.Combine(IO.Path.GetTempPath(), "autre.db")
+        Dim chemin = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "autre.db")
         Registry.CurrentUser.CreateSubKey("SOFTWARE\Quanelor Consult\Quanelor VSP").SetValue("Path BDD", chemin)
 
         Demarrer()

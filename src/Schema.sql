@@ -1,0 +1,54 @@
+-- Base de données d'un dossier (SQLite, à la place du fichier Access d'origine).
+-- La fenêtre principale la crée à partir de ce fichier quand le fichier de lblPathMDB n'existe pas.
+
+-- Société du dossier : ses champs forment l'en-tête et le pied du fichier texte des douanes.
+CREATE TABLE _001_SOCIETE (
+    STE_DOSSIER TEXT PRIMARY KEY,
+    STE_MAT_MATRICULE TEXT,
+    STE_MAT_CLEF TEXT,
+    STE_MAT_CATEG TEXT,
+    STE_MAT_ETAB TEXT,
+    STE_RAISON TEXT,
+    STE_ACTIVITE TEXT,
+    STE_AD_VILLE TEXT,
+    STE_AD_RUE TEXT,
+    STE_AD_NUMERO TEXT,
+    STE_AD_CODE_POSTAL TEXT
+);
+
+-- Lignes de factures par dossier, exercice, annexe et trimestre (24 colonnes, dans l'ordre de la grille).
+CREATE TABLE _003_DETAILS_ANNEXES (
+    DET_DOSSIER TEXT NOT NULL,
+    DET_EXERCICE TEXT NOT NULL,
+    DET_ANNEXE TEXT NOT NULL,
+    DET_TRIMESTRE TEXT NOT NULL,
+    DET_NUM_ORDRE TEXT NOT NULL,
+    DET_FACTURE_NUM TEXT,
+    DET_FACTURE_DATE DATETIME,
+    DET_IDENT_TYPE INTEGER,
+    DET_IDENT_NUM TEXT,
+    DET_IDENT_CLEF TEXT,
+    DET_IDENT_TVA TEXT,
+    DET_IDENT_CAT TEXT,
+    DET_IDENT_ETAB TEXT,
+    DET_RAISON TEXT,
+    DET_ADRESSE TEXT,
+    DET_AUTORISATION_NUM TEXT,
+    DET_AUTORISATION_DATE DATETIME,
+    DET_MONTANT_HTVA DOUBLE,
+    DET_FODEC_TAUX DOUBLE,
+    DET_FODEC_MNT DOUBLE,
+    DET_DC_TAUX DOUBLE,
+    DET_DC_MNT DOUBLE,
+    DET_TVA_TAUX DOUBLE,
+    DET_TVA_MNT DOUBLE,
+    PRIMARY KEY (DET_DOSSIER, DET_EXERCICE, DET_ANNEXE, DET_TRIMESTRE, DET_NUM_ORDRE)
+);
+
+-- Récapitulatif lu par la génération du fichier texte : chaque ligne avec la société de son dossier.
+CREATE VIEW _R_002_RECAPSS AS
+SELECT D.*,
+       S.STE_MAT_MATRICULE, S.STE_MAT_CLEF, S.STE_MAT_CATEG, S.STE_MAT_ETAB, S.STE_RAISON,
+       S.STE_ACTIVITE, S.STE_AD_VILLE, S.STE_AD_RUE, S.STE_AD_NUMERO, S.STE_AD_CODE_POSTAL
+FROM _003_DETAILS_ANNEXES D
+LEFT JOIN _001_SOCIETE S ON S.STE_DOSSIER = D.DET_DOSSIER;
