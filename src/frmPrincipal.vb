@@ -8,10 +8,26 @@ Public Class frmPrincipal
     ' Fenêtre fille active (fixée par frmImportExcel_Activated).
     Public ACTIVE_FORM As Form
 
+    Friend WithEvents mnuPrincipal As New MenuStrip
+    Friend WithEvents mnuTrimestres As New ToolStripMenuItem("&Trimestres")
+
     Public Sub New()
         Me.Text = "Déclaration des ventes en suspension"
         Me.IsMdiContainer = True
         Me.Size = New Size(1260, 1000)
+        For Each TRIMESTRE In {"T1", "T2", "T3", "T4"}
+            mnuTrimestres.DropDownItems.Add("Trimestre " & TRIMESTRE, Nothing, AddressOf mnuTrimestre_Click).Tag = TRIMESTRE
+        Next
+        mnuPrincipal.Items.Add(mnuTrimestres)
+        Me.MainMenuStrip = mnuPrincipal
+        Me.Controls.Add(mnuPrincipal)
+    End Sub
+
+    ' Ouvre la fenêtre trimestrielle (instance par défaut, sur laquelle travaille l'import).
+    Private Sub mnuTrimestre_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Application.OpenForms.OfType(Of frmSaisieTrimestre).Any Then frmSaisieTrimestre.Close()
+        frmSaisieTrimestre.TRIMESTRE_FRM = CType(sender, ToolStripItem).Tag
+        frmSaisieTrimestre.Show()
     End Sub
 
     Private Sub frmPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -185,10 +185,10 @@ Partial Public Class frmSaisieTrimestre
                         End If
                         '--------------------------------------------------------------------------------------
                         '---------------------------------- LES DATES ----------------------------------------
-                        DS = Strings.Right("00" & CStr(Day(CDate(DR_Rs_temp("DET_FACTURE_DATE")))), 2) + _
+                        DS = Strings.Right("00" & CStr(DateAndTime.Day(CDate(DR_Rs_temp("DET_FACTURE_DATE")))), 2) + _
                                Strings.Right("00" & CStr(Month(CDate(DR_Rs_temp("DET_FACTURE_DATE")))), 2) + _
                                Strings.Right("0000" & CStr(Year(CDate(DR_Rs_temp("DET_FACTURE_DATE")))), 4)
-                        DA = Strings.Right("00" & CStr(Day(CDate(DR_Rs_temp("DET_AUTORISATION_DATE")))), 2) + _
+                        DA = Strings.Right("00" & CStr(DateAndTime.Day(CDate(DR_Rs_temp("DET_AUTORISATION_DATE")))), 2) + _
                                Strings.Right("00" & CStr(Month(CDate(DR_Rs_temp("DET_AUTORISATION_DATE")))), 2) + _
                                Strings.Right("0000" & CStr(Year(CDate(DR_Rs_temp("DET_AUTORISATION_DATE")))), 4)
 

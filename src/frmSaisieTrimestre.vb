@@ -22,16 +22,22 @@ Partial Public Class frmSaisieTrimestre
     Friend WithEvents chkTestDateAutorisation As System.Windows.Forms.CheckBox
     '
     Public TRIMESTRE_FRM As String
+    Public TYPE_IDENT As Integer
     Public IDENT_VALIDE As Boolean
     Public DTS04 As DataSet
     Public DTS06 As DataSet
     ' NOM TABLE TRAVAIL
     Public MATABLE As String
     '
-    Private Sub frmSaisieTrimestre_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmSaisieTrimestre_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         FERMER_TRIMESTRE_1()
     End Sub
-    Private Sub frmSaisieTrimestre_Load(sender As Object, e As System.EventArgs)
+    ' La fenêtre d'import ouverte depuis ce trimestre écrit dans ce trimestre : elle se ferme avec lui.
+    Private Sub FERMER_TRIMESTRE_1()
+        Dim IMPORT As frmImportExcel = Application.OpenForms.OfType(Of frmImportExcel).FirstOrDefault(Function(f) f.ANNEXE = TRIMESTRE_FRM)
+        If IMPORT IsNot Nothing Then IMPORT.Close()
+    End Sub
+    Private Sub frmSaisieTrimestre_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         '
         MdiParent = frmPrincipal
         '

@@ -19,9 +19,19 @@ Friend Module Commun
         End Get
     End Property
 
+    ' Exceptions raised while windows handle their messages. As in the program (MyApplication),
+    ' Mono's late messages to a closed MDI child (ObjectDisposedException) are not counted.
+    Friend ReadOnly ExceptionsDesFenetres As New List(Of Exception)
+    Private Sub Application_ThreadException(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        If Not TypeOf e.Exception Is ObjectDisposedException Then ExceptionsDesFenetres.Add(e.Exception)
+    End Sub
+
     ''' <summary>Closes every window and removes the registry keys and database of earlier tests.</summary>
     Friend Sub DemarrageVierge()
         ArreterReponses()
+        RemoveHandler Application.ThreadException, AddressOf Application_ThreadException
+        AddHandler Application.ThreadException, AddressOf Application_ThreadException
+        ExceptionsDesFenetres.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
@@ -67,6 +77,36 @@ Friend Module Commun
             Dim bouton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = Reponse)
             If bouton IsNot Nothing Then bouton.PerformClick() Else f.Close()
         Next
+    End Sub
+
+End Module
+
+''' <summary>Quarter helpers: open a quarter from the main window's menu, and store a line.</summary>
+Friend Module Trimestres
+
+    Friend Function OuvrirTrimestre(ByVal PRINCIPAL As Global.ZalneTra.frmPrincipal, ByVal TRIMESTRE As String) As Global.ZalneTra.frmSaisieTrimestre
+        Dim article = PRINCIPAL.mnuTrimestres.DropDownItems.Cast(Of ToolStripItem).First(Function(a) a.Tag = TRIMESTRE)
+        article.PerformClick()
+        Application.DoEvents()
+        Return Fenetres.frmSaisieTrimestre
+    End Function
+
+    ''' <summary>Stores a C.I.N line of the current file and year directly in the database.</summary>
+    Friend Sub AjouterLigne(ByVal TRIMESTRE As String, ByVal ORDRE As String, ByVal RAISON As String, Optional ByVal IDENT As String = "01234567")
+        Dim ds = Global.ZalneTra.ConnexionBDD.DTS(Reglages.lblPathMDB, "_003_DETAILS_ANNEXES")
+        Dim ligne = ds.Tables(0).NewRow
+        For Each champ In {"DET_FACTURE_NUM", "DET_IDENT_CLEF", "DET_IDENT_TVA", "DET_IDENT_CAT", "DET_IDENT_ETAB", "DET_AUTORISATION_NUM"}
+            ligne(champ) = ""
+        Next
+        For Each champ In {"DET_MONTANT_HTVA", "DET_FODEC_TAUX", "DET_FODEC_MNT", "DET_DC_TAUX", "DET_DC_MNT", "DET_TVA_TAUX", "DET_TVA_MNT"}
+            ligne(champ) = 0
+        Next
+        ligne("DET_DOSSIER") = Reglages.lblCodeDossier : ligne("DET_EXERCICE") = Reglages.lblExercice_En_Cours
+        ligne("DET_ANNEXE") = "SUS" : ligne("DET_TRIMESTRE") = TRIMESTRE : ligne("DET_NUM_ORDRE") = ORDRE
+        ligne("DET_FACTURE_DATE") = New Date(2026, 5, 2) : ligne("DET_AUTORISATION_DATE") = New Date(2026, 1, 2)
+        ligne("DET_IDENT_TYPE") = 2 : ligne("DET_IDENT_NUM") = IDENT
+        ligne("DET_RAISON") = RAISON : ligne("DET_ADRESSE") = "TUNIS"
+        Global.ZalneTra.ConnexionBDD.AJOUTER_ENREGISTREMENT_A_DATASET(ligne, ds, ds.Tables(0), Reglages.lblPathMDB, "_003_DETAILS_ANNEXES")
     End Sub
 
 End Module

@@ -1,0 +1,65 @@
+Imports ZalneTra
+
+<TestFixture>
+Public Class FenetresTests
+
+    <SetUp>
+    Public Sub Preparer()
+        DemarrageVierge()
+    End Sub
+
+    <TearDown>
+    Public Sub Terminer()
+        ArreterReponses()
+        Assert.IsEmpty(ExceptionsDesFenetres)
+    End Sub
+
+    <Test>
+    Public Sub LeMenuOuvreLeTrimestreAvecSesLignesSesDatesEtLeNumeroSuivant()
+        Dim principal = Demarrer()
+        OuvrirTrimestre(principal, "T2")
+        AjouterLigne("T2", "000007", "CLIENT T2")
+        AjouterLigne("T3", "000001", "CLIENT T3")
+
+        Dim trimestre = OuvrirTrimestre(principal, "T2")
+
+        Assert.AreSame(principal, trimestre.MdiParent)
+        Assert.AreEqual(1, trimestre.dtgvDétails.Rows.Count)
+        Assert.AreEqual(24, trimestre.dtgvDétails.Columns.Count)
+        Assert.AreEqual("CLIENT T2", trimestre.dtgvDétails.Item(13, 0).Value)
+        Assert.AreEqual(New Date(2026, 4, 1), trimestre.dtpDateFacture.MinDate)
+        Assert.AreEqual(New Date(2026, 6, 30), trimestre.dtpDateFacture.MaxDate)
+        Assert.AreEqual("000008", trimestre.txtNumOrdre.Text)
+    End Sub
+
+    <Test>
+    Public Sub UnTrimestreVidePropose000001()
+        Dim trimestre = OuvrirTrimestre(Demarrer(), "T4")
+        Assert.AreEqual(0, trimestre.dtgvDétails.Rows.Count)
+        Assert.AreEqual("000001", trimestre.txtNumOrdre.Text)
+    End Sub
+
+    <Test>
+    Public Sub LImportOuvertDuTrimestreEstCeluiDuTrimestre()
+        Dim trimestre = OuvrirTrimestre(Demarrer(), "T2")
+
+        trimestre.btnImportDonnées.PerformClick()
+        Application.DoEvents()
+
+        Dim import = Fenetres.frmImportExcel
+        Assert.IsTrue(import.Visible)
+        Assert.AreEqual("T2", import.ANNEXE)
+        Assert.AreSame(import.CntxtMnuGrilleVSP, import.dtgvImportFromExcel.ContextMenuStrip)
+
+        import.btnFormatDonnées.PerformClick()
+        Application.DoEvents()
+        Assert.AreEqual("T2", Fenetres.frmTypeDonnéesAImporter.ANNEXE)
+        Assert.AreEqual("Num. Facture", Fenetres.frmTypeDonnéesAImporter.dtgvFormat.Item(0, 0).Value)
+        Assert.AreEqual(15, Fenetres.frmTypeDonnéesAImporter.dtgvFormat.Rows.Count)
+
+        trimestre.Close()
+        Application.DoEvents()
+        Assert.IsFalse(Application.OpenForms.OfType(Of frmImportExcel).Any, "l'import se ferme avec son trimestre")
+    End Sub
+
+End Class
