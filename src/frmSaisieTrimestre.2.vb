@@ -128,7 +128,7 @@ Partial Public Class frmSaisieTrimestre
             Dim findedagrovy As Boolean = False
             Do
                 lgnnum += 1
-                If dtgvDétails.Item(3, lgnnum).Value = Me.txtNumOrdre.Text Then
+                If dtgvDétails.Item(4, lgnnum).Value = Me.txtNumOrdre.Text Then
                     findedagrovy = True
                 End If
             Loop Until findedagrovy = True Or lgnnum = Me.dtgvDétails.Rows.Count - 1

@@ -946,6 +946,7 @@ Partial Class frmSaisieTrimestre
         Me.cmbBenefTypeIdentifiant.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbBenefTypeIdentifiant.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbBenefTypeIdentifiant.FormattingEnabled = True
+        Me.cmbBenefTypeIdentifiant.Items.AddRange(New Object() {"Mat. Fiscal", "C.I.N", "N° Passeport", "Autre"})
         Me.cmbBenefTypeIdentifiant.Location = New System.Drawing.Point(143, 64)
         Me.cmbBenefTypeIdentifiant.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
         Me.cmbBenefTypeIdentifiant.Name = "cmbBenefTypeIdentifiant"

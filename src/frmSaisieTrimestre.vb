@@ -174,7 +174,7 @@ Partial Public Class frmSaisieTrimestre
                                                And Double.TryParse(txtMntTVA.Text, Nothing) _
                                                And Double.TryParse(txtTauxFODEC.Text, Nothing) _
                                                And Double.TryParse(txtTauxDC.Text, Nothing) _
-                                               And Double.TryParse(txtTauxFODEC.Text, Nothing) Then
+                                               And Double.TryParse(txtTauxTVA.Text, Nothing) Then
             ' Comparing to vbNullString also matches an empty Text, so blank fields count as
             ' missing. The amounts and rates must parse as Double. VB's And evaluates every
             ' operand.

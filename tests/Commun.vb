@@ -42,6 +42,7 @@ Friend Module Commun
         Next
         If Reglages.lblPathMDB <> "" AndAlso IO.File.Exists(Reglages.lblPathMDB) Then IO.File.Delete(Reglages.lblPathMDB)
         Reglages.lblPathMDB = ""
+        RepondreAuxMessages()
     End Sub
 
     ''' <summary>Shows the main window as the program's start does and returns it.</summary>
@@ -74,7 +75,7 @@ Friend Module Commun
             If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
             Dim champ = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Messages.Add(CStr(champ.GetValue(f)))
-            Dim bouton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = Reponse)
+            Dim bouton = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = Reponse OrElse b.Text.Replace("&", "") = Reponse.ToString())
             If bouton IsNot Nothing Then bouton.PerformClick() Else f.Close()
         Next
     End Sub
