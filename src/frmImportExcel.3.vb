@@ -262,7 +262,7 @@ Partial Public Class frmImportExcel
         End Try
     End Sub
 
-    Private Sub CntxtMnuColler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CntxtMnuColler.Click
+    Private Sub CntxtMnuColler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CntxtMnuColler.Click, ToolStripMenuItem38.Click
         Try
 
             Me.PASTEE()
@@ -279,7 +279,7 @@ Partial Public Class frmImportExcel
         Me.mouseLocation = location
     End Sub
 
-    Private Sub CntxtMnuVider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CntxtMnuVider.Click
+    Private Sub CntxtMnuVider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CntxtMnuVider.Click, ToolStripMenuItem39.Click
         ' Columns are cleared too, so a later, narrower paste does not keep columns widened by an
         ' earlier one. The Annuler caption is left unchanged.
         Try

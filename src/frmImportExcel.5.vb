@@ -77,7 +77,7 @@ Partial Public Class frmImportExcel
         End Try
     End Sub
 
-    Private Sub cntxtSélectionnerTout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntxtSélectionnerTout.Click
+    Private Sub cntxtSélectionnerTout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntxtSélectionnerTout.Click, ToolStripMenuItem41.Click
         Try
             Dim Row As DataGridViewRow
             ' Rows hidden by the current filter are selected as well.

@@ -32,9 +32,12 @@ Public Class frmPrincipal
 
     Private Sub frmPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If REGISTRE_VERIFIER_SI_LOCAL_CONTIENT_LES_CLEFS() Then REGISTRE_TRANSFERER_UNE_COPIE_DES_REGISTRES_AU_CURRENT_USER()
-        ' Dossier du journal d'import (JI.txt) et des modèles Excel.
+        ' Dossier du journal d'import (JI.txt) et des modèles Excel (Templates).
         Dim DOSSIER As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Quanelor Consult", "Quanelor Vte Susp")
-        IO.Directory.CreateDirectory(DOSSIER)
+        IO.Directory.CreateDirectory(IO.Path.Combine(DOSSIER, "Templates"))
+        ' Modèle Excel ouvert par le bouton Excel de l'import.
+        Dim MODELE As String = IO.Path.Combine(DOSSIER, "Templates", "Modèle VSP.xlt")
+        If Not IO.File.Exists(MODELE) Then IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Modèle VSP.xlt"), MODELE)
         My.Settings.lblPathMDB = PATH_MDB_SELON_REGISTRE()
         If My.Settings.lblPathMDB = "" Then
             My.Settings.lblPathMDB = IO.Path.Combine(DOSSIER, "ZalneTra.db")
