@@ -7,6 +7,7 @@ Module Mise_En_forme_Grille
     Sub MISE_EN_FORME_GRILLEE(ByVal GRILLE As DataGridView)
         With GRILLE
             .Font = New Font("Tahoma", 8.25)
+            .DefaultCellStyle.Font = .Font
             .BackgroundColor = Color.White
             .EnableHeadersVisualStyles = False
             .ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
