@@ -195,6 +195,26 @@ Public Class ImportTests
         Assert.AreEqual("1-A214", New frmImportExcel().DEFINIR_OBJ_TYP(0, 0, 0, 0, 0, 50, 100, 0, 0, 0, 0, 0))
     End Sub
 
+    <Test>
+    Public Sub UneValeurRemplaceeColoreLaLigneEnVertEtLeFiltreLaMontre()
+        Demarrer()
+        Import = Fenetres.frmImportExcel
+        Import.ANNEXE = "A1"
+        Import.Show()
+        Coller("2|01234567|BEN ALI|COMPTABLE|TUNIS|1|12000|1500|x".Replace("|", vbTab))
+        Dim noms = "CntxtA100TypeIdentifiant CntxtA100NuméroIdentifiant CntxtA100NomPrénom CntxtA100Poste CntxtA100Adresse CntxtA100SitFamiliale CntxtA100RevenuImposable CntxtA100RetenueRégimeCommun CntxtA100Enfants".Split(" "c)
+        For i = 0 To noms.Length - 1
+            Affecter(i, Membre(noms(i)))
+        Next
+
+        Import.btnAuditerLIgnes.PerformClick()
+
+        Assert.AreEqual(Color.Green, Couleur(0))
+        StringAssert.Contains("Nb. Enfants", Commentaire(0))
+        Import.optErreursNonBloquantes.Checked = True
+        Assert.AreEqual(1, Visibles())
+    End Sub
+
     ' An annex set by a caller: its menu maps the columns, a missing column is listed, a good row is blue and a bad one red.
     <TestCase("A1", "CntxtMnuGrilleAnnexe1", "CntxtA100TypeIdentifiant CntxtA100NuméroIdentifiant CntxtA100NomPrénom CntxtA100Poste CntxtA100Adresse CntxtA100SitFamiliale CntxtA100RevenuImposable CntxtA100RetenueRégimeCommun", "2|01234567|BEN ALI|COMPTABLE|TUNIS|1|12000|1500")>
     <TestCase("A2", "CntxtMnuGrilleAnnexe23", "CntxtA200TypeIdentifiant CntxtA200NuméroIdentifiant CntxtA200NomPrénom CntxtA200PosteActivité CntxtA200Adresse CntxtA202MntHonorires15 CntxtA200RetenueOpérée CntxtA200MontantNetServi", "2|01234567|STE CONSEIL|CONSEIL|TUNIS|1000|150|850")>
