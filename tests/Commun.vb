@@ -20,10 +20,10 @@ Friend Module Commun
     End Property
 
     ' Exceptions raised while windows handle their messages. As in the program (MyApplication),
-    ' Mono's late messages to a closed MDI child (ObjectDisposedException) are not counted.
+    ' those raised inside Mono's Windows Forms alone are not counted.
     Friend ReadOnly ExceptionsDesFenetres As New List(Of Exception)
     Private Sub Application_ThreadException(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
-        If Not TypeOf e.Exception Is ObjectDisposedException Then ExceptionsDesFenetres.Add(e.Exception)
+        If (e.Exception.StackTrace & "").Contains(" ZalneTra.") Then ExceptionsDesFenetres.Add(e.Exception)
     End Sub
 
     ''' <summary>Closes every window and removes the registry keys and database of earlier tests.</summary>

@@ -2,10 +2,12 @@ Namespace My
 
     Partial Friend Class MyApplication
 
-        ' Sous Mono, une fenêtre fille MDI fermée peut encore recevoir les messages déjà en file
-        ' (souris, cadre) : leur accès à la fenêtre libérée ne doit pas arrêter le programme.
+        ' Sous Mono, Windows Forms lève parfois ses propres exceptions en traitant ses messages
+        ' (messages en file pour une fenêtre fille MDI déjà fermée, cellule courante restée sur une
+        ' ligne supprimée) : le programme continue. Une exception passée par le code du programme
+        ' garde le comportement par défaut.
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
-            If TypeOf e.Exception Is ObjectDisposedException Then e.ExitApplication = False
+            If Not (e.Exception.StackTrace & "").Contains(" ZalneTra.") Then e.ExitApplication = False
         End Sub
 
     End Class
