@@ -35,6 +35,14 @@ Public Class frmTypeDonnéesAImporter
         Dim IDENTITE() As String = {"Type Identifiant|1, 2, 3 ou 4|Oui", "Num. Ident.|" & IDENTIFIANT & "|Oui", "Raison Sociale|" & TEXTE & "|Oui", "Activité|" & TEXTE & "|Oui", "Adresse|" & TEXTE & "|Oui"}
         Dim RETENUE() As String = {"R/S opérée|" & MONTANT & "|Oui", "Mnt. Net Servi|" & MONTANT & "|Oui"}
         Dim LIGNES As New List(Of String)
+        ' Annexes 2 à 6 : identité, colonnes d'assiette puis, sauf pour l'annexe 6, retenue et net servi.
+        Dim ANNEXE_TIERS = Sub(ASSIETTES() As String, OBLIGATOIRE As String)
+                               LIGNES.AddRange(IDENTITE)
+                               For Each ASSIETTE In ASSIETTES
+                                   LIGNES.Add(ASSIETTE & "|" & MONTANT & "|" & OBLIGATOIRE)
+                               Next
+                               If ANNEXE <> "A6" Then LIGNES.AddRange(RETENUE)
+                           End Sub
         Select Case ANNEXE
             Case "T1", "T2", "T3", "T4"
                 LIGNES.AddRange({"Num. Facture|" & TEXTE & "|Oui", "Date Facture|Date comprise dans le trimestre|Oui", "Type Identifiant|1, 2, 3 ou 4|Oui", _
@@ -49,37 +57,18 @@ Public Class frmTypeDonnéesAImporter
                                  "Avantages en nature|" & MONTANT & "|Non", "Brut Imposable|" & MONTANT & "|Non", "Rev. Réinvesti|" & MONTANT & "|Non", _
                                  "Retenue 20%|" & MONTANT & "|Non", "Redevance|" & MONTANT & "|Non", "Salaire Net|" & MONTANT & "|Non"})
             Case "A2"
-                LIGNES.AddRange(IDENTITE)
-                For Each ASSIETTE In {"Honoraire 15%", "Commissions 15%", "Courtages 15%", "Loyers 15%", "Rémun. Act. N. Commerc. 15%", "Honoraire Régime réel 5%", "Jetons de présence 20%", _
-                                      "Salariés occasionnels 15%", "Plus-value immobilière 2,5%", "Loyers des hôtels 5%", "Rémunérations Artistes et créateurs 5%", "Honoraire Bur. Etud. Export 2,5%"}
-                    LIGNES.Add(ASSIETTE & "|" & MONTANT & "|Une au moins")
-                Next
-                LIGNES.AddRange(RETENUE)
+                ANNEXE_TIERS({"Honoraire 15%", "Commissions 15%", "Courtages 15%", "Loyers 15%", "Rémun. Act. N. Commerc. 15%", "Honoraire Régime réel 5%", "Jetons de présence 20%", _
+                              "Salariés occasionnels 15%", "Plus-value immobilière 2,5%", "Loyers des hôtels 5%", "Rémunérations Artistes et créateurs 5%", "Honoraire Bur. Etud. Export 2,5%"}, "Une au moins")
             Case "A3"
-                LIGNES.AddRange(IDENTITE)
-                For Each ASSIETTE In {"Int. Cpt. Spéciaux d'épargne 20%", "Int. Autres Cap. MObiliers 20%", "Int. Bques non établies 5%"}
-                    LIGNES.Add(ASSIETTE & "|" & MONTANT & "|Une au moins")
-                Next
-                LIGNES.AddRange(RETENUE)
+                ANNEXE_TIERS({"Int. Cpt. Spéciaux d'épargne 20%", "Int. Autres Cap. MObiliers 20%", "Int. Bques non établies 5%"}, "Une au moins")
             Case "A4"
-                LIGNES.AddRange(IDENTITE)
+                ANNEXE_TIERS({"Honoraire 15%", "Commissions 15%", "Courtages 15%", "Loyers 15%", "Rémun. Act. N. Commerc. 15%", "Activités de Construction 5%", "Activités de Montage 10%", _
+                              "Services de Contrôle 15%", "Plus-value immob. 2,5%", "Revenus des valeurs mobilières 15%", "Jetons de présence 20%", "Plus-value de cession des actions 10-30%"}, "Une au moins")
                 LIGNES(0) = "Type Identifiant|3 ou 4|Oui"
-                For Each ASSIETTE In {"Honoraire 15%", "Commissions 15%", "Courtages 15%", "Loyers 15%", "Rémun. Act. N. Commerc. 15%", "Activités de Construction 5%", "Activités de Montage 10%", _
-                                      "Services de Contrôle 15%", "Plus-value immob. 2,5%", "Revenus des valeurs mobilières 15%", "Jetons de présence 20%", "Plus-value de cession des actions 10-30%"}
-                    LIGNES.Add(ASSIETTE & "|" & MONTANT & "|Une au moins")
-                Next
-                LIGNES.AddRange(RETENUE)
             Case "A5"
-                LIGNES.AddRange(IDENTITE)
-                For Each ASSIETTE In {"Marché 1,5%", "TVA retenue à 50%", "TVA retenue à 100%"}
-                    LIGNES.Add(ASSIETTE & "|" & MONTANT & "|Une au moins")
-                Next
-                LIGNES.AddRange(RETENUE)
+                ANNEXE_TIERS({"Marché 1,5%", "TVA retenue à 50%", "TVA retenue à 100%"}, "Une au moins")
             Case "A6"
-                LIGNES.AddRange(IDENTITE)
-                For Each ASSIETTE In {"Mnt Ristourne Commerciale et Non Commerciale", "Mnt des ventes aux Personnes Physiques soumises au régime forfaitaire", "Mnt de l'avance sur les ventes aux forfaitaires"}
-                    LIGNES.Add(ASSIETTE & "|" & MONTANT & "|Non")
-                Next
+                ANNEXE_TIERS({"Mnt Ristourne Commerciale et Non Commerciale", "Mnt des ventes aux Personnes Physiques soumises au régime forfaitaire", "Mnt de l'avance sur les ventes aux forfaitaires"}, "Non")
         End Select
         ' Sous Mono, Load revient quand MdiParent est fixé : la liste repart de zéro.
         dtgvFormat.Rows.Clear()

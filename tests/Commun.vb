@@ -93,7 +93,7 @@ Friend Module Trimestres
     End Function
 
     ''' <summary>Stores a C.I.N line of the current file and year directly in the database.</summary>
-    Friend Sub AjouterLigne(ByVal TRIMESTRE As String, ByVal ORDRE As String, ByVal RAISON As String, Optional ByVal IDENT As String = "01234567")
+    Friend Sub AjouterLigne(ByVal TRIMESTRE As String, ByVal ORDRE As String, ByVal RAISON As String)
         Dim ds = Global.ZalneTra.ConnexionBDD.DTS(Reglages.lblPathMDB, "_003_DETAILS_ANNEXES")
         Dim ligne = ds.Tables(0).NewRow
         For Each champ In {"DET_FACTURE_NUM", "DET_IDENT_CLEF", "DET_IDENT_TVA", "DET_IDENT_CAT", "DET_IDENT_ETAB", "DET_AUTORISATION_NUM"}
@@ -105,9 +105,25 @@ Friend Module Trimestres
         ligne("DET_DOSSIER") = Reglages.lblCodeDossier : ligne("DET_EXERCICE") = Reglages.lblExercice_En_Cours
         ligne("DET_ANNEXE") = "SUS" : ligne("DET_TRIMESTRE") = TRIMESTRE : ligne("DET_NUM_ORDRE") = ORDRE
         ligne("DET_FACTURE_DATE") = New Date(2026, 5, 2) : ligne("DET_AUTORISATION_DATE") = New Date(2026, 1, 2)
-        ligne("DET_IDENT_TYPE") = 2 : ligne("DET_IDENT_NUM") = IDENT
+        ligne("DET_IDENT_TYPE") = 2 : ligne("DET_IDENT_NUM") = "01234567"
         ligne("DET_RAISON") = RAISON : ligne("DET_ADRESSE") = "TUNIS"
         Global.ZalneTra.ConnexionBDD.AJOUTER_ENREGISTREMENT_A_DATASET(ligne, ds, ds.Tables(0), Reglages.lblPathMDB, "_003_DETAILS_ANNEXES")
     End Sub
 
 End Module
+
+''' <summary>Window tests: a clean start before, no message box left answering and no window exception after.</summary>
+Public MustInherit Class TestsDeFenetres
+
+    <SetUp>
+    Public Sub Preparer()
+        DemarrageVierge()
+    End Sub
+
+    <TearDown>
+    Public Sub Terminer()
+        ArreterReponses()
+        Assert.IsEmpty(ExceptionsDesFenetres)
+    End Sub
+
+End Class

@@ -2,17 +2,7 @@ Imports ZalneTra
 
 <TestFixture>
 Public Class FenetresTests
-
-    <SetUp>
-    Public Sub Preparer()
-        DemarrageVierge()
-    End Sub
-
-    <TearDown>
-    Public Sub Terminer()
-        ArreterReponses()
-        Assert.IsEmpty(ExceptionsDesFenetres)
-    End Sub
+    Inherits TestsDeFenetres
 
     <Test>
     Public Sub LeMenuOuvreLeTrimestreAvecSesLignesSesDatesEtLeNumeroSuivant()

@@ -2,6 +2,7 @@ Imports ZalneTra
 
 <TestFixture>
 Public Class ImportTests
+    Inherits TestsDeFenetres
 
     Private Import As frmImportExcel
 
@@ -9,17 +10,6 @@ Public Class ImportTests
     Private Const HORS_TRIMESTRE As String = "2" & vbTab & "F002" & vbTab & "15/05/2026" & vbTab & "2" & vbTab & "01234567" & vbTab & "CLIENT MAI" & vbTab & "TUNIS" & vbTab & "AUT2" & vbTab & "10/01/2026" & vbTab & "1000" & vbTab & "1" & vbTab & "10" & vbTab & "2" & vbTab & "20,2" & vbTab & "19" & vbTab & "195,738"
     Private Const IDENT_FAUX As String = "3" & vbTab & "F003" & vbTab & "16/02/2026" & vbTab & "1" & vbTab & "1282182/X/A/M/000" & vbTab & "CLIENT MF" & vbTab & "TUNIS" & vbTab & "AUT3" & vbTab & "10/01/2026" & vbTab & "1000" & vbTab & "1" & vbTab & "10" & vbTab & "2" & vbTab & "20,2" & vbTab & "19" & vbTab & "195,738"
     Private Const FODEC_ILLISIBLE As String = "4" & vbTab & "F004" & vbTab & "17/02/2026" & vbTab & "2" & vbTab & "07654321" & vbTab & "CLIENT FODEC" & vbTab & "TUNIS" & vbTab & "AUT4" & vbTab & "10/01/2026" & vbTab & "1000" & vbTab & "abc" & vbTab & "10" & vbTab & "2" & vbTab & "20,2" & vbTab & "19" & vbTab & "195,738"
-
-    <SetUp>
-    Public Sub Preparer()
-        DemarrageVierge()
-    End Sub
-
-    <TearDown>
-    Public Sub Terminer()
-        ArreterReponses()
-        Assert.IsEmpty(ExceptionsDesFenetres)
-    End Sub
 
     ' Main window -> quarter T1 (holding order 000004) -> import button.
     Private Function OuvrirImportDuT1() As frmSaisieTrimestre

@@ -2,19 +2,13 @@ Imports ZalneTra
 
 <TestFixture>
 Public Class TrimestreTests
+    Inherits TestsDeFenetres
 
     Private Trimestre As frmSaisieTrimestre
 
     <SetUp>
-    Public Sub Preparer()
-        DemarrageVierge()
+    Public Sub OuvrirLeTrimestre()
         Trimestre = OuvrirTrimestre(Demarrer(), "T2")
-    End Sub
-
-    <TearDown>
-    Public Sub Terminer()
-        ArreterReponses()
-        Assert.IsEmpty(ExceptionsDesFenetres)
     End Sub
 
     ' Types a beneficiary and the amounts as a user does: type first, then the other boxes.
