@@ -52,4 +52,22 @@ Public Class FenetresTests
         Assert.IsFalse(Application.OpenForms.OfType(Of frmImportExcel).Any, "l'import se ferme avec son trimestre")
     End Sub
 
+    <Test>
+    Public Sub UneErreurDuProgrammeEstMontreeEtLeProgrammeContinue()
+        Dim gestionnaire = GetType(Global.ZalneTra.My.MyApplication).GetMethod("MyApplication_UnhandledException", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim erreur As Exception = Nothing
+        Try
+            Fenetres.frmImportExcel.COPYY()
+        Catch ex As Exception
+            erreur = ex
+        End Try
+        For Each exception In {erreur, New InvalidOperationException("levée par Mono seul")}
+            Dim e As New ApplicationServices.UnhandledExceptionEventArgs(True, exception)
+            gestionnaire.Invoke(Global.ZalneTra.My.MyProject.Application, {Nothing, e})
+            Assert.IsFalse(e.ExitApplication)
+        Next
+
+        Assert.AreEqual({erreur.Message}, Messages)
+    End Sub
+
 End Class
