@@ -1074,8 +1074,8 @@ Partial Public Class frmImportExcel
                     End Select
                 Next Column
 
-                ' The invoice, identity, authorisation number and untaxed amount columns are
-                ' required. The rate and tax columns are validated only when present.
+                ' The invoice, identity, authorisation number and date and untaxed amount
+                ' columns are required. The rate and tax columns are validated only when present.
                 If (NumFactureExiste = False Or _
                     DateFactureExiste = False Or _
                     TypeIdentifiantExiste = False Or _
@@ -1083,6 +1083,7 @@ Partial Public Class frmImportExcel
                     RsExiste = False Or _
                     AdresseExiste = False Or _
                     NumAutorisationExiste = False Or _
+                    DateAutorisationExiste = False Or _
                     MntHTaxeExiste = False) Then
                     MsgBox("Les colonnes ci-dessous doivent obligatoirement exister dans les données à importer :" & vbCrLf & vbCrLf & _
                            "- Num. Facture" & vbCrLf & _

@@ -75,6 +75,10 @@ Public Class ImportTests
         Assert.AreEqual(Color.Red, Couleur(3))
         StringAssert.Contains("Tx Fodec", Commentaire(3))
         Assert.IsTrue(Import.btnImporterDonnées.Enabled)
+
+        Affecter(8, Import.ToolStripMenuItem37)
+        Import.btnAuditerLIgnes.PerformClick()
+        StringAssert.Contains("doivent obligatoirement exister", Messages.Single, "la date d'autorisation est obligatoire")
     End Sub
 
     <Test>
