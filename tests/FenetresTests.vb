@@ -40,6 +40,11 @@ Public Class FenetresTests
         Assert.IsTrue(import.Visible)
         Assert.AreEqual("T2", import.ANNEXE)
         Assert.AreSame(import.CntxtMnuGrilleVSP, import.dtgvImportFromExcel.ContextMenuStrip)
+        Assert.AreEqual(Color.DarkGreen, import.btnColler.BackColor, "le bouton garde la couleur de son concepteur")
+        MiseenFormeBouton.ALL_CONTROLS_MOUSE_MOVE(import.btnColler, EventArgs.Empty)
+        Assert.AreNotEqual(Color.DarkGreen, import.btnColler.BackColor, "mis en évidence sous la souris")
+        MiseenFormeBouton.ALL_CONTROLS_MOUSE_LEAVE(import.btnColler, EventArgs.Empty)
+        Assert.AreEqual(Color.DarkGreen, import.btnColler.BackColor)
 
         import.btnFormatDonnées.PerformClick()
         Application.DoEvents()
