@@ -25,6 +25,20 @@ Public Class frmTypeDonnéesAImporter
         Controls.Add(dtgvFormat)
     End Sub
 
+    ' Show sur la fenêtre déjà ouverte : elle est remplie pour l'ANNEXE que l'appelant vient de
+    ' fixer et passe au premier plan. Sous Mono, les fenêtres filles recréées en fixant MdiParent
+    ' restent affichées devant ; les autres sont remises derrière elle, dans leur ordre.
+    Public Shadows Sub Show()
+        If Visible Then
+            frmTypeDonnéesAImporter_Load(Me, EventArgs.Empty)
+            Activate()
+            For Each FENETRE In Parent.Controls.OfType(Of Form).Where(Function(F) F IsNot Me).ToList()
+                FENETRE.SendToBack()
+            Next
+        End If
+        MyBase.Show()
+    End Sub
+
     Private Sub frmTypeDonnéesAImporter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MdiParent = frmPrincipal
         Text = "Format des données à importer - " & ANNEXE

@@ -31,7 +31,12 @@ Public Class FenetresTests
 
     <Test>
     Public Sub LImportOuvertDuTrimestreEstCeluiDuTrimestre()
-        Dim trimestre = OuvrirTrimestre(Demarrer(), "T2")
+        Dim principal = Demarrer()
+        OuvrirTrimestre(principal, "T1").btnImportDonnées.PerformClick()
+        Fenetres.frmImportExcel.btnFormatDonnées.PerformClick()
+        Application.DoEvents()
+        Dim format = Fenetres.frmTypeDonnéesAImporter
+        Dim trimestre = OuvrirTrimestre(principal, "T2")
 
         trimestre.btnImportDonnées.PerformClick()
         Application.DoEvents()
@@ -48,7 +53,9 @@ Public Class FenetresTests
 
         import.btnFormatDonnées.PerformClick()
         Application.DoEvents()
-        Assert.AreEqual("T2", Fenetres.frmTypeDonnéesAImporter.ANNEXE)
+        Assert.AreSame(format, Fenetres.frmTypeDonnéesAImporter, "la fenêtre du T1, restée ouverte, resservie")
+        StringAssert.EndsWith("- T2", format.Text)
+        Assert.AreSame(format, principal.ActiveMdiChild, "au premier plan")
         Assert.AreEqual("Num. Facture", Fenetres.frmTypeDonnéesAImporter.dtgvFormat.Item(0, 0).Value)
         Assert.AreEqual(15, Fenetres.frmTypeDonnéesAImporter.dtgvFormat.Rows.Count)
 
