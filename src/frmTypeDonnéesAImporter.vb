@@ -84,7 +84,7 @@ Public Class frmTypeDonnéesAImporter
             Case "A6"
                 ANNEXE_TIERS({"Mnt Ristourne Commerciale et Non Commerciale", "Mnt des ventes aux Personnes Physiques soumises au régime forfaitaire", "Mnt de l'avance sur les ventes aux forfaitaires"}, "Non")
         End Select
-        ' Sous Mono, Load revient quand MdiParent est fixé : la liste repart de zéro.
+        ' Load revient quand MdiParent est fixé (Mono) et à chaque Show : la liste repart de zéro.
         dtgvFormat.Rows.Clear()
         For Each LIGNE In LIGNES
             dtgvFormat.Rows.Add(LIGNE.Split("|"c))
