@@ -58,9 +58,9 @@ Partial Public Class frmImportExcel
             rowstr = str.Split(Microsoft.VisualBasic.vbLf)
             ' There is one grid row per LF-separated piece, including the empty piece after
             ' Excel's final line feed. Example: "a[TAB]b CR LF c[TAB]d CR LF" gives three pieces
-            ' and three rows, the third empty. After the loop the last grid row is removed, which
-            ' for text ending in a line feed is that empty row. Rows already in the grid are kept
-            ' up to this count.
+            ' and three rows, the third empty. After the loop that empty last row is removed;
+            ' text without a final line feed has no such row and keeps all of its rows. Rows
+            ' already in the grid are kept up to this count.
             Me.dtgvImportFromExcel.RowCount = rowstr.Length
 
             'insertion dans la DataGridView
@@ -106,7 +106,7 @@ Partial Public Class frmImportExcel
                 rocur += 1
             End While
             'Correction du bug ref#00012
-            Me.dtgvImportFromExcel.Rows.RemoveAt(Me.dtgvImportFromExcel.Rows.Count - 1)
+            If rowstr(rowstr.Length - 1) = "" Then Me.dtgvImportFromExcel.Rows.RemoveAt(Me.dtgvImportFromExcel.Rows.Count - 1)
         End If
     End Sub
 #End Region

@@ -1191,10 +1191,13 @@ Partial Public Class frmImportExcel
                                     ' This fixed lower bound is converted from a string under the
                                     ' current culture, like the A1 year bounds.
                                     Dim MinAutorisation As Date = "01/01/2000"
-                                    ' The upper bound is the invoice date read earlier in this row
-                                    ' and is inclusive. An authorisation dated the same day as the
-                                    ' invoice passes; one dated a day later is rejected.
-                                    Dim MaxAutorisation As Date = DateFacture
+                                    ' The upper bound is this row's invoice date, wherever its
+                                    ' column lies, and is inclusive. An authorisation dated the same
+                                    ' day as the invoice passes; one dated a day later is rejected.
+                                    ' An unreadable invoice date leaves the lowest date, so the row
+                                    ' is rejected.
+                                    Dim MaxAutorisation As Date
+                                    Date.TryParse(dtgvImportFromExcel.Item("DET_FACTURE_DATE", intRowIndex).Value, MaxAutorisation)
                                     Dim DateAutorisationxls As Date = Now.Date
                                     If Date.TryParse(dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value, DateAutorisationxls) = False Then
                                         LaLigneEstRejetee = True

@@ -38,6 +38,7 @@ Partial Public Class frmImportExcel
                 'route journal comptable
                 Dim CHEMIN_JOURNAL_COMT_IMPORT As String
                 Dim JICT As System.IO.StreamWriter
+                Dim LIGNES_IMPORTEES As New List(Of DataRow)
                 ' The audit runs first so that the row colours below are up to date. A red row
                 ' means a blocking error, and the import stops before anything is read or written.
                 btnAuditerLIgnes_Click(Nothing, Nothing)
@@ -123,9 +124,8 @@ Partial Public Class frmImportExcel
                     Try
                         ' Fatal fields are the invoice number and date, identifier type and
                         ' number, name, address, authorisation number and date, and amount before
-                        ' tax. If one fails, the method ends. Rows from earlier passes have
-                        ' already gone through AJOUTER_ENREGISTREMENT_A_DATASET, and this exit
-                        ' does not undo them. The success summary is not written.
+                        ' tax. If one fails, the method ends before any row is saved, rows
+                        ' from earlier passes included. The success summary is not written.
                         DET_FACTURE_NUM = dtgvImportFromExcel("DET_FACTURE_NUM", i).Value
                         ' Cut to 20 characters before the character conversion, so the conversion
                         ' works only on the kept part.
@@ -423,11 +423,14 @@ Partial Public Class frmImportExcel
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
                     End Try
 
-                    ' Each row is handed over as soon as all its fields are set, so rows are saved
-                    ' one at a time and not as one batch at the end.
-                    ConnexionBDD.AJOUTER_ENREGISTREMENT_A_DATASET(_003_CHECK_ROW, DTS06, DTB06, My.Settings.lblPathMDB, _
-                                      "_003_DETAILS_ANNEXES")
+                    ' Each row is kept once all its fields are set; the rows are saved together
+                    ' after the loop, so a fatal error on a later row leaves the quarter as it was.
+                    LIGNES_IMPORTEES.Add(_003_CHECK_ROW)
                     'FIN DE L'ENREGISTREMENT LIGNE PAR LIGNE
+                Next
+                For Each LIGNE As DataRow In LIGNES_IMPORTEES
+                    ConnexionBDD.AJOUTER_ENREGISTREMENT_A_DATASET(LIGNE, LIGNE.Table.DataSet, LIGNE.Table, My.Settings.lblPathMDB, _
+                                      "_003_DETAILS_ANNEXES")
                 Next
                 ' The form is closed before the quarterly screen is refreshed. The local values
                 ' used below are still available after Close.

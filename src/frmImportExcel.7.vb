@@ -83,8 +83,8 @@ Partial Public Class frmImportExcel
             Dim i As Integer
             i = mouseLocation.ColumnIndex
             Call Mise_En_forme_Grille.GESTION_COLONNES(dtgvImportFromExcel.Columns(i), True, "Nb. Enfants", 110, False, 2)
-            ' The child count uses the same three-decimal amount format as the money columns.
-            dtgvImportFromExcel.Columns(i).DefaultCellStyle.Format = "# ##0.000"
+            ' The child count is a whole number, formatted without decimals like the day count.
+            dtgvImportFromExcel.Columns(i).DefaultCellStyle.Format = "# ##0"
             dtgvImportFromExcel.Columns(i).Name = "DET_ENFANTS"
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -123,6 +123,22 @@ Public Class ImportTests
     End Sub
 
     <Test>
+    Public Sub UneErreurFataleNEnregistreAucuneLigne()
+        OuvrirImportDuT1()
+        Coller(BONNE, BONNE)
+        Import.chkModèleQuanelor.Checked = True
+        Import.btnAuditerLIgnes.PerformClick()
+        ' Lines hidden by the filter are not audited again: lines pasted over them reach the import as they are.
+        Import.optErreursBloquantes.Checked = True
+        Coller(BONNE, BONNE.Replace("15/02/2026", "31/02/2026"))
+
+        Import.btnImporterDonnées.PerformClick()
+
+        StringAssert.Contains("a échoué", Messages.Last)
+        Assert.AreEqual(1, ConnexionBDD.DTS(Reglages.lblPathMDB, "_003_DETAILS_ANNEXES").Tables(0).Rows.Count, "seule la ligne déjà là")
+    End Sub
+
+    <Test>
     Public Sub UnTauxNonAffecteEstImporteAZeroEtCompteCommeAdaptation()
         Dim trimestre = OuvrirImportDuT1()
         Coller(BONNE)
@@ -142,9 +158,9 @@ Public Class ImportTests
     Public Sub LeMenuDesColonnesAffecteColleVideEtSelectionne()
         OuvrirImportDuT1()
         Assert.AreSame(Import.CntxtMnuGrilleVSP, Import.dtgvImportFromExcel.ContextMenuStrip)
-        Clipboard.SetText(BONNE & vbCrLf & BONNE & vbCrLf)
+        Clipboard.SetText(BONNE & vbCrLf & BONNE)
         Import.ToolStripMenuItem38.PerformClick()
-        Assert.AreEqual(2, Import.dtgvImportFromExcel.Rows.Count)
+        Assert.AreEqual(2, Import.dtgvImportFromExcel.Rows.Count, "la dernière ligne sans saut de ligne est gardée")
 
         Affecter(1, Import.CntxtVSPNumFacture)
         Assert.AreEqual("Num. Facture", Import.dtgvImportFromExcel.Columns(1).HeaderText)
