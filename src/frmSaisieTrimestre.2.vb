@@ -234,8 +234,9 @@ Partial Public Class frmSaisieTrimestre
         '****************************************************************************************
         If Me.cmbBenefTypeIdentifiant.SelectedItem = "Mat. Fiscal" Then
             ' Prefixing "0" lets an empty identifier convert to 0 instead of failing CDbl. For
-            ' example, "" becomes "0" (0) and "1234567" becomes "01234567" (1234567).
-            IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+            ' example, "" becomes "0" (0) and "1234567" becomes "01234567" (1234567). Text that
+            ' is not a number, such as letters kept from a passport, is simply invalid.
+            IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
             ' Not IDENT_VALIDE = False is the same as IDENT_VALIDE. The establishment check is
             ' left out here because the Mat. Fiscal branch above has just set it to "000", which
             ' passes.
@@ -271,7 +272,7 @@ Partial Public Class frmSaisieTrimestre
     Private Sub txtBenefIdentifiant_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBenefIdentifiant.TextChanged
         Select Case cmbBenefTypeIdentifiant.Text
             Case "Mat. Fiscal"
-                IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+                IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
                 ' For Mat. Fiscal, the identifier and key must match, TVA and category must be
                 ' chosen, and the establishment must be numeric and exactly 3 characters long,
                 ' e.g. "000".
@@ -299,7 +300,7 @@ Partial Public Class frmSaisieTrimestre
         ' Mat. Fiscal is item 0 and the other three types are items 1 to 3.
         Select Case cmbBenefTypeIdentifiant.SelectedIndex
             Case 0
-                IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+                IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
                 If Not IDENT_VALIDE = False And Me.cmbBenefTVA.Text <> "" And Me.cmbBenefCatégorie.Text <> "" And Double.TryParse(Me.txtBenefEtab.Text, 0.0) And Len(txtBenefEtab.Text) = 3 Then
                     IDENT_VALIDE = True
                 Else
@@ -323,7 +324,7 @@ Partial Public Class frmSaisieTrimestre
     Private Sub cmbBenefTVA_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBenefTVA.SelectedIndexChanged
         Select Case cmbBenefTypeIdentifiant.SelectedIndex
             Case 0
-                IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+                IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
                 If Not IDENT_VALIDE = False And Me.cmbBenefTVA.Text <> "" And Me.cmbBenefCatégorie.Text <> "" And Double.TryParse(Me.txtBenefEtab.Text, 0.0) And Len(txtBenefEtab.Text) = 3 Then
                     IDENT_VALIDE = True
                 Else
@@ -346,7 +347,7 @@ Partial Public Class frmSaisieTrimestre
     Private Sub cmbBenefCatégorie_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBenefCatégorie.SelectedIndexChanged
         Select Case cmbBenefTypeIdentifiant.SelectedIndex
             Case 0
-                IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+                IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
                 If Not IDENT_VALIDE = False And Me.cmbBenefTVA.Text <> "" And Me.cmbBenefCatégorie.Text <> "" And Double.TryParse(Me.txtBenefEtab.Text, 0.0) And Len(txtBenefEtab.Text) = 3 Then
                     IDENT_VALIDE = True
                 Else
@@ -369,7 +370,7 @@ Partial Public Class frmSaisieTrimestre
     Private Sub txtBenefEtab_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBenefEtab.TextChanged
         Select Case cmbBenefTypeIdentifiant.SelectedIndex
             Case 0
-                IDENT_VALIDE = MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
+                IDENT_VALIDE = IsNumeric("0" & Me.txtBenefIdentifiant.Text) AndAlso MATRICULE_TRUE_FALSE(CDbl("0" & Me.txtBenefIdentifiant.Text), Me.cmbBenefClef.Text)
                 If Not IDENT_VALIDE = False And Me.cmbBenefTVA.Text <> "" And Me.cmbBenefCatégorie.Text <> "" And Double.TryParse(Me.txtBenefEtab.Text, 0.0) And Len(txtBenefEtab.Text) = 3 Then
                     IDENT_VALIDE = True
                 Else
@@ -484,9 +485,9 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtTauxDC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTauxDC.TextChanged
-        If Double.TryParse(txtMntHTVA.Text, 0.0) And Double.TryParse(txtTauxDC.Text, 0.0) Then
-            ' The DC base is the HTVA amount plus the FODEC amount. Only HTVA and the DC rate are
-            ' checked with TryParse, so txtMntFODEC must already hold a number here.
+        If Double.TryParse(txtMntHTVA.Text, 0.0) And Double.TryParse(txtTauxDC.Text, 0.0) And Double.TryParse(txtMntFODEC.Text, 0.0) Then
+            ' The DC base is the HTVA amount plus the FODEC amount; it is computed only when all
+            ' three boxes hold a number.
             txtMntDC.Text = Format((CDbl(txtMntHTVA.Text) + CDbl(txtMntFODEC.Text)) * CDbl(txtTauxDC.Text) / 100, "0.000")
         End If
         Call txtTauxTVA_TextChanged(Nothing, Nothing)

@@ -15,7 +15,7 @@ Partial Public Class frmSaisieTrimestre
 
         Dim Valeur As Double
 
-        If Double.TryParse(txtMntHTVA.Text, Valeur) And Double.TryParse(txtTauxTVA.Text, Valeur) And Double.TryParse(txtMntFODEC.Text, Valeur) Then
+        If Double.TryParse(txtMntHTVA.Text, Valeur) And Double.TryParse(txtTauxTVA.Text, Valeur) And Double.TryParse(txtMntFODEC.Text, Valeur) And Double.TryParse(txtMntDC.Text, Valeur) Then
             ' The VAT base is the amount before tax plus FODEC plus DC, and the result has three
             ' decimals: 1000 + 10 + 0 at 19 gives 191.900.
             txtMntTVA.Text = Format(((CDbl(txtMntHTVA.Text) + CDbl(txtMntFODEC.Text) + CDbl(txtMntDC.Text)) * CDbl(txtTauxTVA.Text)) / 100, "0.000")
@@ -86,6 +86,8 @@ Partial Public Class frmSaisieTrimestre
             SaveFileDialog1.FilterIndex = 1     'Type de fichier texte
             '-----------------------------------------------------------------------------------------------------
 
+            ' Declared outside the Try so that the Catch closes a file left open by an error.
+            Dim b As IO.StreamWriter = Nothing
             Try
                 ' It stays -1 until the detail loop starts, so an error raised by the dialog, file
                 ' creation or the header is reported without a record number.
@@ -93,7 +95,6 @@ Partial Public Class frmSaisieTrimestre
                 If SaveFileDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 
                     '----- Debut de l'écriture dans le fichier texte ----------------
-                    Dim b As IO.StreamWriter
                     ' CreateText overwrites a file of the same name if one already exists.
                     b = IO.File.CreateText(SaveFileDialog1.FileName.ToString)
                     '------------------------ ENREGISTREMENT DONNEES -----------------------------------------------------------
@@ -226,22 +227,22 @@ Partial Public Class frmSaisieTrimestre
 
                     If Total_MntFODEC >= 0 Then
                         Total_MntFODEC = Math.Round(Total_MntFODEC, 3)
-                        ' FODEC and DC totals are also cut to a whole number of thousandths with
-                        ' Int after rounding.
-                        Mnt_FODEC = Strings.Right("000000000000000" & CStr(Int(Total_MntFODEC * 1000)), 15)
+                        ' FODEC and DC totals are also turned into a whole number of thousandths
+                        ' with Round after rounding, since the product may land just below it.
+                        Mnt_FODEC = Strings.Right("000000000000000" & CStr(Math.Round(Total_MntFODEC * 1000)), 15)
                     Else
                         Total_MntFODEC = Math.Round(Total_MntFODEC, 3)
                         Total_MntFODEC = -Total_MntFODEC
-                        Mnt_FODEC = "-" & Strings.Right("000000000000000" & CStr(Int(Total_MntFODEC * 1000)), 14)
+                        Mnt_FODEC = "-" & Strings.Right("000000000000000" & CStr(Math.Round(Total_MntFODEC * 1000)), 14)
                     End If
 
                     If Total_MntDC >= 0 Then
                         Total_MntDC = Math.Round(Total_MntDC, 3)
-                        Mnt_DC = Strings.Right("000000000000000" & CStr(Int(Total_MntDC * 1000)), 15)
+                        Mnt_DC = Strings.Right("000000000000000" & CStr(Math.Round(Total_MntDC * 1000)), 15)
                     Else
                         Total_MntDC = Math.Round(Total_MntDC, 3)
                         Total_MntDC = -Total_MntDC
-                        Mnt_DC = "-" & Strings.Right("000000000000000" & CStr(Int(Total_MntDC * 1000)), 14)
+                        Mnt_DC = "-" & Strings.Right("000000000000000" & CStr(Math.Round(Total_MntDC * 1000)), 14)
                     End If
 
                     If Total_MntTVA >= 0 Then
@@ -304,6 +305,7 @@ Partial Public Class frmSaisieTrimestre
                 End If
             Catch ex As Exception
                 '------- AFFICHER LE NUMERO DU MESSAGE D'ERREUR ET SON LIBELE ---------
+                If b IsNot Nothing Then b.Close()
                 If It = -1 Then
                     MsgBox(ex.Message)
                 Else

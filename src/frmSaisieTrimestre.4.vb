@@ -70,22 +70,22 @@ Partial Public Class frmSaisieTrimestre
             ' are not loaded.
             Me.cmbBenefTypeIdentifiant.SelectedIndex = DR03.Item("DET_IDENT_TYPE") - 1
             ' Each field has its own Try, so a null or unconvertible column leaves that control
-            ' holding the previous line's value rather than a blank.
-            Try : Me.txtBenefIdentifiant.Text = DR03.Item("DET_IDENT_NUM") : Catch : End Try
-            Try : Me.cmbBenefClef.Text = DR03.Item("DET_IDENT_CLEF") : Catch : End Try
-            Try : Me.cmbBenefTVA.Text = DR03.Item("DET_IDENT_TVA") : Catch : End Try
-            Try : Me.cmbBenefCatégorie.Text = DR03.Item("DET_IDENT_CAT") : Catch : End Try
-            Try : Me.txtBenefEtab.Text = DR03.Item("DET_IDENT_ETAB") : Catch : End Try
-            Try : Me.txtBenefAdresse.Text = DR03.Item("DET_ADRESSE") : Catch : End Try
-            Try : Me.txtNumFact.Text = DR03.Item("DET_FACTURE_NUM") : Catch : End Try
-            Try : Me.txtNumAutoris.Text = DR03.Item("DET_AUTORISATION_NUM") : Catch : End Try
-            Try : Me.txtMntHTVA.Text = Format(DR03.Item("DET_MONTANT_HTVA"), "0.000") : Catch : End Try
-            Try : Me.txtMntFODEC.Text = Format(DR03.Item("DET_FODEC_MNT"), "0.000") : Catch : End Try
-            Try : Me.txtMntDC.Text = Format(DR03.Item("DET_DC_MNT"), "0.000") : Catch : End Try
-            Try : Me.txtMntTVA.Text = Format(DR03.Item("DET_TVA_MNT"), "0.000") : Catch : End Try
-            Try : Me.txtTauxFODEC.Text = Format(DR03.Item("DET_FODEC_TAUX"), "0.00") : Catch : End Try
-            Try : Me.txtTauxDC.Text = Format(DR03.Item("DET_DC_TAUX"), "0.00") : Catch : End Try
-            Try : Me.txtTauxTVA.Text = Format(DR03.Item("DET_TVA_TAUX"), "0.00") : Catch : End Try
+            ' blank rather than holding the previous line's value.
+            Try : Me.txtBenefIdentifiant.Text = DR03.Item("DET_IDENT_NUM") : Catch : Me.txtBenefIdentifiant.Text = "" : End Try
+            Try : Me.cmbBenefClef.Text = DR03.Item("DET_IDENT_CLEF") : Catch : Me.cmbBenefClef.SelectedIndex = -1 : End Try
+            Try : Me.cmbBenefTVA.Text = DR03.Item("DET_IDENT_TVA") : Catch : Me.cmbBenefTVA.SelectedIndex = -1 : End Try
+            Try : Me.cmbBenefCatégorie.Text = DR03.Item("DET_IDENT_CAT") : Catch : Me.cmbBenefCatégorie.SelectedIndex = -1 : End Try
+            Try : Me.txtBenefEtab.Text = DR03.Item("DET_IDENT_ETAB") : Catch : Me.txtBenefEtab.Text = "" : End Try
+            Try : Me.txtBenefAdresse.Text = DR03.Item("DET_ADRESSE") : Catch : Me.txtBenefAdresse.Text = "" : End Try
+            Try : Me.txtNumFact.Text = DR03.Item("DET_FACTURE_NUM") : Catch : Me.txtNumFact.Text = "" : End Try
+            Try : Me.txtNumAutoris.Text = DR03.Item("DET_AUTORISATION_NUM") : Catch : Me.txtNumAutoris.Text = "" : End Try
+            Try : Me.txtMntHTVA.Text = Format(DR03.Item("DET_MONTANT_HTVA"), "0.000") : Catch : Me.txtMntHTVA.Text = "" : End Try
+            Try : Me.txtMntFODEC.Text = Format(DR03.Item("DET_FODEC_MNT"), "0.000") : Catch : Me.txtMntFODEC.Text = "" : End Try
+            Try : Me.txtMntDC.Text = Format(DR03.Item("DET_DC_MNT"), "0.000") : Catch : Me.txtMntDC.Text = "" : End Try
+            Try : Me.txtMntTVA.Text = Format(DR03.Item("DET_TVA_MNT"), "0.000") : Catch : Me.txtMntTVA.Text = "" : End Try
+            Try : Me.txtTauxFODEC.Text = Format(DR03.Item("DET_FODEC_TAUX"), "0.00") : Catch : Me.txtTauxFODEC.Text = "" : End Try
+            Try : Me.txtTauxDC.Text = Format(DR03.Item("DET_DC_TAUX"), "0.00") : Catch : Me.txtTauxDC.Text = "" : End Try
+            Try : Me.txtTauxTVA.Text = Format(DR03.Item("DET_TVA_TAUX"), "0.00") : Catch : Me.txtTauxTVA.Text = "" : End Try
             ' A stored date outside the picker's current MinDate/MaxDate fails, and the picker
             ' keeps its prior date.
             Try : Me.dtpDateFacture.Text = DR03.Item("DET_FACTURE_DATE") : Catch : End Try

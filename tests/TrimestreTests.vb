@@ -62,6 +62,14 @@ Public Class TrimestreTests
         Assert.AreEqual("20,000", Trimestre.txtMntFODEC.Text)
         Assert.AreEqual("20,400", Trimestre.txtMntDC.Text)
         Assert.AreEqual("197,676", Trimestre.txtMntTVA.Text)
+
+        Trimestre.txtMntDC.Text = ""
+        Trimestre.txtTauxTVA.Text = "18"
+        Assert.AreEqual("197,676", Trimestre.txtMntTVA.Text, "pas de calcul sur un montant D.C vide")
+        Assert.IsFalse(Trimestre.btnValider.Enabled)
+        Trimestre.txtMntFODEC.Text = ""
+        Trimestre.txtTauxDC.Text = "3"
+        Assert.AreEqual("", Trimestre.txtMntDC.Text, "pas de calcul sur un montant FODEC vide")
     End Sub
 
     <Test>
@@ -91,6 +99,11 @@ Public Class TrimestreTests
         RepondreAuxMessages(DialogResult.Yes)
         Valider()
         Assert.AreEqual(1, Trimestre.dtgvDétails.Rows.Count)
+
+        Trimestre.cmbBenefTypeIdentifiant.SelectedItem = "N° Passeport"
+        Trimestre.txtBenefIdentifiant.Text = "AB12345"
+        Trimestre.cmbBenefTypeIdentifiant.SelectedItem = "Mat. Fiscal"
+        Assert.IsTrue(Trimestre.picBénéficiaireError.Visible, "des lettres ne font pas un M.F")
     End Sub
 
     <Test>
@@ -123,6 +136,15 @@ Public Class TrimestreTests
         Assert.AreEqual("&Modifier", Trimestre.btnValider.Text)
         Assert.AreEqual("01234567", Trimestre.txtBenefIdentifiant.Text)
         Assert.AreEqual("1000,000", Trimestre.txtMntHTVA.Text)
+
+        AjouterLigne("T2", "000002", "SANS ADRESSE")
+        Dim ds = ConnexionBDD.DTS(Reglages.lblPathMDB, "_003_DETAILS_ANNEXES", "DET_NUM_ORDRE", "=", "000002")
+        ds.Tables(0).Rows(0)("DET_ADRESSE") = DBNull.Value
+        ConnexionBDD.MODIFIER_ENREGISTREMENT_A_DATASET(Nothing, ds, ds.Tables(0), Reglages.lblPathMDB, "_003_DETAILS_ANNEXES")
+        Trimestre.txtNumOrdre.Text = "000002"
+        Assert.AreEqual("SANS ADRESSE", Trimestre.txtBenefRaison.Text)
+        Assert.AreEqual("", Trimestre.txtBenefAdresse.Text, "pas l'adresse de la ligne précédente")
+        Assert.IsFalse(Trimestre.btnValider.Enabled)
     End Sub
 
     <Test>
