@@ -1196,8 +1196,8 @@ Partial Public Class frmImportExcel
                                     ' day as the invoice passes; one dated a day later is rejected.
                                     ' An unreadable invoice date leaves the lowest date, so the row
                                     ' is rejected.
-                                    Dim MaxAutorisation As Date
-                                    Date.TryParse(dtgvImportFromExcel.Item("DET_FACTURE_DATE", intRowIndex).Value, MaxAutorisation)
+                                    Date.TryParse(dtgvImportFromExcel.Item("DET_FACTURE_DATE", intRowIndex).Value, DateFacture)
+                                    Dim MaxAutorisation As Date = DateFacture
                                     Dim DateAutorisationxls As Date = Now.Date
                                     If Date.TryParse(dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value, DateAutorisationxls) = False Then
                                         LaLigneEstRejetee = True
