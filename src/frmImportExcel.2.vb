@@ -1,4 +1,0 @@
-Partial Public Class frmImportExcel
-    Inherits System.Windows.Forms.Form
-
-End Class
