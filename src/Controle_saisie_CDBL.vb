@@ -4,7 +4,7 @@
 Module Controle_saisie_CDBL
 
     ''' <summary>Réécrit un nombre avec DECIMALES décimales, sans séparateur de milliers ; un autre texte reste tel quel.</summary>
-    Sub FORMATAGE_MONETAIRE_SANS_ESAPCES(ByVal ZONE As TextBox, ByVal DECIMALES As Integer)
+    Sub FORMATAGE_MONETAIRE_SANS_ESPACES(ByVal ZONE As TextBox, ByVal DECIMALES As Integer)
         Dim VALEUR As Double
         If Double.TryParse(ZONE.Text, VALEUR) Then ZONE.Text = VALEUR.ToString("F" & DECIMALES)
     End Sub

@@ -946,56 +946,54 @@ Partial Public Class frmImportExcel
                     dtgvImportFromExcel.Columns(dtgvImportFromExcel.ColumnCount - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                 End If
 
-                ' This index only drives the colouring and comments; no row is removed from the
-                ' grid.
-                For LigneASupprimerIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(LigneASupprimerIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
+                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
-                    If dtgvImportFromExcel.Rows(LigneASupprimerIndex).Visible = True Then
+                    If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
                         Dim LaLigneEtaitMiseAJour As Boolean = False
 
                         For intColIndex As Integer = 0 To dtgvImportFromExcel.Columns.Count - 1
                             Select Case dtgvImportFromExcel.Columns(intColIndex).HeaderText
                                 Case "Type Identifiant"
-                                    If dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value <> "1" And _
-                                        dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value <> "2" And _
-                                        dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value <> "3" And _
-                                        dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value <> "4" Then
+                                    If dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value <> "1" And _
+                                        dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value <> "2" And _
+                                        dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value <> "3" And _
+                                        dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value <> "4" Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Type Identifiant' doit être égal à 1, 2, 3 ou à 4 (M.F / CIN / Passeport / Autre)."
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Type Identifiant' doit être égal à 1, 2, 3 ou à 4 (M.F / CIN / Passeport / Autre)."
                                         Exit For
                                     End If
                                 Case "Num. Ident."
                                     Try
                                         ' This uses the same lookup by column Name as in A2, with
                                         ' the same Catch behaviour when a name is missing.
-                                        LaLigneEstRejetee = Not TestMatriculeFiscal.TEST_STRUCTURE_MF_COMPLETE(dtgvImportFromExcel.Item("DET_IDENT_TYPE", LigneASupprimerIndex).Value, dtgvImportFromExcel.Item("DET_IDENT_NUM", LigneASupprimerIndex).Value)
+                                        LaLigneEstRejetee = Not TestMatriculeFiscal.TEST_STRUCTURE_MF_COMPLETE(dtgvImportFromExcel.Item("DET_IDENT_TYPE", intRowIndex).Value, dtgvImportFromExcel.Item("DET_IDENT_NUM", intRowIndex).Value)
                                         If LaLigneEstRejetee = True Then
-                                            dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Numéro Identifiant' doit respecter la structure d'un M.F ou d'une CIN."
+                                            dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Numéro Identifiant' doit respecter la structure d'un M.F ou d'une CIN."
                                             Exit For
                                         End If
                                     Catch
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Numéro Identifiant' doit respecter la structure d'un M.F ou d'une CIN."
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Numéro Identifiant' doit respecter la structure d'un M.F ou d'une CIN."
                                         Exit For
                                     End Try
                                 Case "Raison Sociale"
-                                    If dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value = "" Then
+                                    If dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value = "" Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Nom & Prénom' ne doit pas être vide."
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Nom & Prénom' ne doit pas être vide."
                                         Exit For
                                     End If
                                 Case "Adresse"
-                                    If dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value = "" Then
+                                    If dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value = "" Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Adresse' ne doit pas être vide."
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Adresse' ne doit pas être vide."
                                         Exit For
                                     End If
                                 Case "Activité"
-                                    If dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value = "" Then
+                                    If dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value = "" Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs 'Poste' ne doit pas être vide."
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs 'Poste' ne doit pas être vide."
                                         Exit For
                                     End If
 
@@ -1003,38 +1001,38 @@ Partial Public Class frmImportExcel
                                 ' links the three.
                                 Case "Mnt Ristourne Commerciale et Non Commerciale"
                                     Dim mntDouble As Double = 0
-                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value, mntDouble) = False Then
+                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value, mntDouble) = False Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
                                         Exit For
                                     End If
                                 Case "Mnt des ventes aux Personnes Physiques soumises au régime forfaitaire"
                                     Dim mntDouble As Double = 0
-                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value, mntDouble) = False Then
+                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value, mntDouble) = False Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
                                         Exit For
                                     End If
                                 Case "Mnt de l'avance sur les ventes aux forfaitaires"
                                     Dim mntDouble As Double = 0
-                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, LigneASupprimerIndex).Value, mntDouble) = False Then
+                                    If Double.TryParse(dtgvImportFromExcel.Item(intColIndex, intRowIndex).Value, mntDouble) = False Then
                                         LaLigneEstRejetee = True
-                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
+                                        dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = "Le champs '" & dtgvImportFromExcel.Columns(intColIndex).HeaderText & "' doit être de type double. Remplacez les champs vides par des 0"
                                         Exit For
                                     End If
                             End Select
                         Next intColIndex
 
                         If LaLigneEstRejetee = True Then
-                            dtgvImportFromExcel.Rows(LigneASupprimerIndex).DefaultCellStyle.ForeColor = Color.Red
+                            dtgvImportFromExcel.Rows(intRowIndex).DefaultCellStyle.ForeColor = Color.Red
                         ElseIf LaLigneEtaitMiseAJour = True Then
-                            dtgvImportFromExcel.Rows(LigneASupprimerIndex).DefaultCellStyle.ForeColor = Color.Green
+                            dtgvImportFromExcel.Rows(intRowIndex).DefaultCellStyle.ForeColor = Color.Green
                         Else
-                            dtgvImportFromExcel.Rows(LigneASupprimerIndex).DefaultCellStyle.ForeColor = Color.Blue
-                            dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, LigneASupprimerIndex).Value = ""
+                            dtgvImportFromExcel.Rows(intRowIndex).DefaultCellStyle.ForeColor = Color.Blue
+                            dtgvImportFromExcel.Item(dtgvImportFromExcel.ColumnCount - 1, intRowIndex).Value = ""
                         End If
                     End If
-                Next LigneASupprimerIndex
+                Next intRowIndex
                 btnImporterDonnées.Enabled = True
                 dtgvImportFromExcel.Columns(dtgvImportFromExcel.ColumnCount - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
             End If

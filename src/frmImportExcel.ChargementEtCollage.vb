@@ -14,7 +14,7 @@ Partial Public Class frmImportExcel
     ''' Copier les cellules sélectionnées de la grille dans le presse-papier
     ''' </summary>
     ''' <history>23/09/2010</history>
-    Sub COPYY()
+    Sub COPIER()
         ' GetClipboardContent returns Nothing when no cell is selected, and
         ' Clipboard.SetDataObject throws on Nothing. This method has no handler of its own, so the
         ' caller must catch.
@@ -32,7 +32,7 @@ Partial Public Class frmImportExcel
     ''' la premiere erreur de copy/colle de la case sélectionnée pour le collage
     ''' </summary>
     ''' <history>23/09/2010</history>
-    Sub PASTEE()
+    Sub COLLER()
         'Déclaration d'un tableau de données pour le clipboard
         Dim str As String
         'Stockage du contenu du coller dans un tableau de chaîne de caractères
@@ -113,7 +113,7 @@ Partial Public Class frmImportExcel
 
     Private Sub btnValider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            PASTEE()
+            COLLER()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -265,7 +265,7 @@ Partial Public Class frmImportExcel
     Private Sub CntxtMnuColler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CntxtMnuColler.Click, ToolStripMenuItem38.Click
         Try
 
-            Me.PASTEE()
+            Me.COLLER()
             ' Pasting sets the Annuler caption, so the next click on that button clears the grid
             ' instead of closing the form.
             Me.btnAnnuler.Text = "&Annuler"
@@ -294,7 +294,7 @@ Partial Public Class frmImportExcel
     Private Sub btnColler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColler.Click
 
         Try
-            Me.PASTEE()
+            Me.COLLER()
             ' Same caption switch as the context-menu paste.
             Me.btnAnnuler.Text = "&Annuler"
         Catch ex As Exception

@@ -18,7 +18,7 @@ Partial Public Class frmImportExcel
                 Dim DTS06 As DataSet
                 Dim DTB06 As DataTable
                 'Variables compteurs(qui sont aussi incrémenter dans le code!!!!!)
-                Dim a, i, ii As Integer
+                Dim NB_ADAPTATIONS, i, ii As Integer
                 Dim NEWORDRE As Integer
                 Dim lastOrdree As Long
                 'Variables redondantes représentant des champs dans les dataset/tables
@@ -91,7 +91,7 @@ Partial Public Class frmImportExcel
                 ' therefore not held open while rows are processed, and lines written before a
                 ' fatal exit are already on disk.
                 JICT.Close()
-                a = 0
+                NB_ADAPTATIONS = 0
                 i = 0
                 For i = 0 To (dtgvImportFromExcel.Rows.Count - 1)
                     '=>J'incrémente le numero d'ordre en boucle au fur et à mesure de l'exécution du code
@@ -187,24 +187,24 @@ Partial Public Class frmImportExcel
                         ' The identifier type must already be stored (see the step above), since
                         ' every part below is taken from the same pair of type and number. Any
                         ' exception here is fatal for the whole import.
-                        Dim a1 = TestMatriculeFiscal.TEST_STRUCTURE_MF_COMPLETE(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
+                        Dim STRUCTURE_VALIDE = TestMatriculeFiscal.TEST_STRUCTURE_MF_COMPLETE(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         _003_CHECK_ROW("DET_IDENT_NUM") = TestMatriculeFiscal.IDENTIFIANT_NUMERO(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         _003_CHECK_ROW("DET_IDENT_CLEF") = TestMatriculeFiscal.IDENTIFIANT_CLEF(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         _003_CHECK_ROW("DET_IDENT_TVA") = TestMatriculeFiscal.IDENTIFIANT_TVA(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         _003_CHECK_ROW("DET_IDENT_CAT") = TestMatriculeFiscal.IDENTIFIANT_CATEG(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         _003_CHECK_ROW("DET_IDENT_ETAB") = TestMatriculeFiscal.IDENTIFIANT_ETAB(dtgvImportFromExcel("DET_IDENT_TYPE", i).Value, dtgvImportFromExcel("DET_IDENT_NUM", i).Value)
                         ' An identifier that fails the structure test does not stop the import. It
-                        ' is journaled, the counter a goes up, and the row is still saved with the
+                        ' is journaled, NB_ADAPTATIONS goes up, and the row is still saved with the
                         ' parts already filled in above.
-                        If a1 = False Then
+                        If STRUCTURE_VALIDE = False Then
                             'TRACABILITE DE L'ADAPTATION
                             CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                                   "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                             JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                            a = a + 1
-                            ' Numbered journal entries use a five-digit running number from a,
+                            NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                            ' Numbered journal entries use a five-digit running number from NB_ADAPTATIONS,
                             ' followed by the four-digit grid row (i + 1, starting from 1).
-                            JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ERREUR A LA LIGNE : " & _
+                            JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ERREUR A LA LIGNE : " & _
                                 Strings.Right("0000" & (i + 1), 4) & " - " & _
                                 "CHAMPS 'NUMERO IDENTIFIANT' INVALIDE")
                             JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -329,14 +329,14 @@ Partial Public Class frmImportExcel
                         _003_CHECK_ROW("DET_FODEC_TAUX") = DET_FODEC_TAUX
                     Catch
                         ' The rates and tax amounts are optional. A value that cannot be read is
-                        ' stored as 0, counted in a, and journaled as an adaptation, and the row
+                        ' stored as 0, counted in NB_ADAPTATIONS, and journaled as an adaptation, and the row
                         ' is still imported.
                         _003_CHECK_ROW("DET_FODEC_TAUX") = 0
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                      "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                     "TAUX FODEC INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -351,8 +351,8 @@ Partial Public Class frmImportExcel
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                              "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                     "MNT FODEC INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -367,8 +367,8 @@ Partial Public Class frmImportExcel
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                              "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                     "TAUX DROITS DE CONSOMMATION INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -383,8 +383,8 @@ Partial Public Class frmImportExcel
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                              "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                    "MNT DROITS DE CONSOMMATION INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -399,8 +399,8 @@ Partial Public Class frmImportExcel
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                              "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                    "TAUX TVA INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -416,8 +416,8 @@ Partial Public Class frmImportExcel
                         CHEMIN_JOURNAL_COMT_IMPORT = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                           "\Quanelor Consult\Quanelor Vte Susp\" & "JI.txt"
                         JICT = System.IO.File.AppendText(CHEMIN_JOURNAL_COMT_IMPORT) 'descend le curseur d'ecriture juste avant la fin du fichier
-                        a = a + 1
-                        JICT.WriteLine(Strings.Right("00000" & a, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
+                        NB_ADAPTATIONS = NB_ADAPTATIONS + 1
+                        JICT.WriteLine(Strings.Right("00000" & NB_ADAPTATIONS, 5) & " - " & "ADAPTATION EFFECTUEE A LA LIGNE : " & _
                                     Strings.Right("0000" & (i + 1), 4) & " - " & _
                                    "MNT TVA INVALIDE ou INEXISTANT, REMPLACE PAR 0")
                         JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
@@ -468,9 +468,9 @@ Partial Public Class frmImportExcel
                 ' Any fatal error leaves the method before this point, so a finished import always
                 ' has zero fatal errors here.
                 JICT.WriteLine("NBRE D'ERREURS FATALES : " & "00000")
-                ' a counts the identifier errors as well as the zero replacements, because both
+                ' NB_ADAPTATIONS counts the identifier errors as well as the zero replacements, because both
                 ' add to the same counter.
-                JICT.WriteLine("NBRE D'ADAPTATIONS AUTOMATIQUES : " & Strings.Right("00000" & a, 5))
+                JICT.WriteLine("NBRE D'ADAPTATIONS AUTOMATIQUES : " & Strings.Right("00000" & NB_ADAPTATIONS, 5))
                 JICT.WriteLine("____________________")
                 JICT.Close() 'Important à ne pas oublier pour eviter les verrrous durant la fermeture de l'application
                 MsgBox("Opération terminée avec succès." & vbCrLf & _

@@ -451,7 +451,7 @@ Partial Public Class frmImportExcel
     End Sub
 
     Private Sub CopierLaSélectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopierLaSélectionToolStripMenuItem.Click
-        COPYY()
+        COPIER()
     End Sub
 
 End Class

@@ -383,7 +383,7 @@ Partial Public Class frmImportExcel
     Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Try
 
-            PASTEE()
+            COLLER()
 
             ' After a paste the button caption becomes "Annuler". The ampersand makes Alt+A its
             ' keyboard shortcut.
@@ -456,7 +456,7 @@ Partial Public Class frmImportExcel
     Private Sub ToolStripMenuItem5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem5.Click
         Try
 
-            PASTEE()
+            COLLER()
 
             ' After a paste the button caption becomes "Annuler". The ampersand makes Alt+A its
             ' keyboard shortcut.

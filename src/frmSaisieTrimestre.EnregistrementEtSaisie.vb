@@ -125,13 +125,13 @@ Partial Public Class frmSaisieTrimestre
 
             ' This starts at -1 because the index is incremented before it is first read.
             Dim lgnnum As Integer = -1 'ligne actuelle
-            Dim findedagrovy As Boolean = False
+            Dim TROUVEE As Boolean = False
             Do
                 lgnnum += 1
                 If dtgvDétails.Item(4, lgnnum).Value = Me.txtNumOrdre.Text Then
-                    findedagrovy = True
+                    TROUVEE = True
                 End If
-            Loop Until findedagrovy = True Or lgnnum = Me.dtgvDétails.Rows.Count - 1
+            Loop Until TROUVEE = True Or lgnnum = Me.dtgvDétails.Rows.Count - 1
             Me.dtgvDétails.Rows(lgnnum).Selected = True
             dtgvDétails.FirstDisplayedScrollingRowIndex = lgnnum
 
@@ -400,7 +400,7 @@ Partial Public Class frmSaisieTrimestre
     Private Sub txtMntHTVA_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntHTVA.Leave
         ' Amounts are formatted to 3 decimals, and rates to 2 (see the Leave handlers for the
         ' rates).
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(txtMntHTVA, 3)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(txtMntHTVA, 3)
     End Sub
 
     Private Sub txtMntHTVA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntHTVA.TextChanged
@@ -419,7 +419,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtMntDC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntDC.Leave
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(txtMntDC, 3)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(txtMntDC, 3)
     End Sub
 
     Private Sub txtMntDC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntDC.TextChanged
@@ -431,7 +431,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtMntFODEC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntFODEC.Leave
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(txtMntFODEC, 3)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(txtMntFODEC, 3)
     End Sub
 
     Private Sub txtMntFODEC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntFODEC.TextChanged
@@ -443,7 +443,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtMntTVA_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntTVA.Leave
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(txtMntTVA, 3)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(txtMntTVA, 3)
     End Sub
 
     Private Sub txtMntTVA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMntTVA.TextChanged
@@ -457,7 +457,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtTauxFODEC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTauxFODEC.Leave
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtTauxFODEC, 2)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtTauxFODEC, 2)
     End Sub
 
     Private Sub txtTauxFODEC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTauxFODEC.TextChanged
@@ -481,7 +481,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtTauxDC_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTauxDC.Leave
-        Call FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtTauxDC, 2)
+        Call FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtTauxDC, 2)
     End Sub
 
     Private Sub txtTauxDC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTauxDC.TextChanged

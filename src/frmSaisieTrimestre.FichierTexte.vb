@@ -8,7 +8,7 @@ Partial Public Class frmSaisieTrimestre
     End Sub
 
     Private Sub txtTauxTVA_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTauxTVA.Leave
-        FORMATAGE_MONETAIRE_SANS_ESAPCES(txtTauxTVA, 2)
+        FORMATAGE_MONETAIRE_SANS_ESPACES(txtTauxTVA, 2)
     End Sub
 
     Private Sub txtTauxTVA_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTauxTVA.TextChanged

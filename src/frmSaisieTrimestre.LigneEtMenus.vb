@@ -23,19 +23,19 @@ Partial Public Class frmSaisieTrimestre
             Me.txtBenefEtab.Text = "000"
             Me.txtBenefAdresse.Text = ""
             Me.txtMntHTVA.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtMntHTVA, 3)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtMntHTVA, 3)
             Me.txtMntFODEC.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtMntFODEC, 3)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtMntFODEC, 3)
             Me.txtMntDC.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtMntDC, 3)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtMntDC, 3)
             Me.txtMntTVA.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtMntTVA, 3)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtMntTVA, 3)
             Me.txtTauxFODEC.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtTauxFODEC, 2)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtTauxFODEC, 2)
             Me.txtTauxDC.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtTauxDC, 2)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtTauxDC, 2)
             Me.txtTauxTVA.Text = "0"
-            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(Me.txtTauxTVA, 2)
+            Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(Me.txtTauxTVA, 2)
             Me.txtNumAutoris.Text = "0"
             Me.txtNumFact.Text = "0"
 
@@ -114,8 +114,8 @@ Partial Public Class frmSaisieTrimestre
         Try
             Dim i As Integer
             If Me.dtgvDétails.SelectedRows.Count > 0 Then
-                Dim MSgVideo As Integer = MsgBox("Vous êtes sur le point de supprimer toute la sélection. Voulez-vous continuer?", MsgBoxStyle.YesNo)
-                If MSgVideo = vbYes Then
+                Dim REPONSE As Integer = MsgBox("Vous êtes sur le point de supprimer toute la sélection. Voulez-vous continuer?", MsgBoxStyle.YesNo)
+                If REPONSE = vbYes Then
                     ' The loop walks the selection from the end, so rows removed from the bound
                     ' grid during the loop do not shift the indices still to visit.
                     For i = Me.dtgvDétails.SelectedRows.Count - 1 To 0 Step -1

@@ -30,10 +30,10 @@ Partial Public Class frmSaisieTrimestre
     Public MATABLE As String
     '
     Private Sub frmSaisieTrimestre_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        FERMER_TRIMESTRE_1()
+        FERMER_IMPORT_DU_TRIMESTRE()
     End Sub
     ' La fenêtre d'import ouverte depuis ce trimestre écrit dans ce trimestre : elle se ferme avec lui.
-    Private Sub FERMER_TRIMESTRE_1()
+    Private Sub FERMER_IMPORT_DU_TRIMESTRE()
         Dim IMPORT As frmImportExcel = Application.OpenForms.OfType(Of frmImportExcel).FirstOrDefault(Function(f) f.ANNEXE = TRIMESTRE_FRM)
         If IMPORT IsNot Nothing Then IMPORT.Close()
     End Sub

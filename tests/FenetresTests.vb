@@ -69,7 +69,7 @@ Public Class FenetresTests
         Dim gestionnaire = GetType(Global.ZalneTra.My.MyApplication).GetMethod("MyApplication_UnhandledException", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim erreur As Exception = Nothing
         Try
-            Fenetres.frmImportExcel.COPYY()
+            Fenetres.frmImportExcel.COPIER()
         Catch ex As Exception
             erreur = ex
         End Try

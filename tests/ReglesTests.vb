@@ -37,10 +37,10 @@ Public Class ReglesTests
     <Test>
     Public Sub LesMontantsSontReecritsSansSeparateurDeMilliers()
         Dim zone As New TextBox With {.Text = "1500"}
-        ZalneTra.Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(zone, 3)
+        ZalneTra.Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(zone, 3)
         Assert.AreEqual("1500,000", zone.Text)
         zone.Text = "abc"
-        ZalneTra.Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESAPCES(zone, 3)
+        ZalneTra.Controle_saisie_CDBL.FORMATAGE_MONETAIRE_SANS_ESPACES(zone, 3)
         Assert.AreEqual("abc", zone.Text)
     End Sub
 
