@@ -90,7 +90,7 @@ Partial Public Class frmImportExcel
                     ' result is rounded on assignment to the Integer Value. With 3 rows it steps
                     ' 33.3 → 33, 66.7 → 67, then exactly 100 on the last row, so it never exceeds
                     ' 100. Rounding is to even: with 8 rows the first step, 12.5, becomes 12.
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         ' The flags are reset for each row. A row that failed a previous audit and
@@ -401,7 +401,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
@@ -555,7 +555,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
@@ -693,7 +693,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
@@ -830,7 +830,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
@@ -947,7 +947,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False
@@ -1102,7 +1102,7 @@ Partial Public Class frmImportExcel
                 End If
 
                 For intRowIndex As Integer = 0 To dtgvImportFromExcel.Rows.Count - 1
-                    Me.ProgressBar1.Value = ((CDbl(intRowIndex) + 1) / dtgvImportFromExcel.Rows.Count) * 100
+                    Me.ProgressBar1.Value = ((intRowIndex + 1) / dtgvImportFromExcel.Rows.Count) * 100
 
                     If dtgvImportFromExcel.Rows(intRowIndex).Visible = True Then
                         Dim LaLigneEstRejetee As Boolean = False

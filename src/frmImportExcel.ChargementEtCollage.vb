@@ -327,8 +327,7 @@ Partial Public Class frmImportExcel
             ' empty, so no question is asked and nothing is removed.
             If Me.dtgvImportFromExcel.SelectedRows.Count > 0 Then
                 msgReturn = MsgBox("Vous êtes sur le point de supprimer toute la sélection. Vouolez-vous continuer?", MsgBoxStyle.YesNo)
-                ' 6 is the Yes result of MsgBox.
-                If msgReturn = 6 Then
+                If msgReturn = vbYes Then
                     ' Rows are removed from the last selected one down, since each removal shrinks
                     ' SelectedRows and would shift the items not yet visited. Hidden rows stay
                     ' even when selected.

@@ -18,9 +18,8 @@ Partial Public Class frmImportExcel
                 Dim DTS06 As DataSet
                 Dim DTB06 As DataTable
                 'Variables compteurs(qui sont aussi incrémenter dans le code!!!!!)
-                Dim NB_ADAPTATIONS, i, ii As Integer
+                Dim NB_ADAPTATIONS, i As Integer
                 Dim NEWORDRE As Integer
-                Dim lastOrdree As Long
                 'Variables redondantes représentant des champs dans les dataset/tables
                 Dim DET_FACTURE_NUM As String
                 Dim DET_FACTURE_DATE As Date
@@ -57,17 +56,14 @@ Partial Public Class frmImportExcel
                 DTB04 = DTS04.Tables("_003_DETAILS_ANNEXES")
                 'DETERMINATION DU NUM D'ORDRE DE DEPART A COMPARER AVEC LES NUM D'ORDRE DU FICHIER EXCEL
                 ' le récupérer un peu avant de démarrer la boucle en incrémentant dans le compteur ( lui secondant)
-                ii = 0
-                ' ii is always 0 at this point, so this test is true only when the quarter has no
-                ' stored lines yet. In that case numbering starts at 1.
-                If ii > DTB04.Rows.Count - 1 Then
+                ' A quarter with no stored lines yet starts numbering at 1.
+                If DTB04.Rows.Count = 0 Then
                     NEWORDRE = 1
                 Else
                     ' Takes the last six characters of DET_NUM_ORDRE on the last row of the loaded
                     ' table and adds one. For "000041" this gives 42. This assumes the last loaded
                     ' row holds the highest number; if it does not, numbers may repeat.
-                    lastOrdree = CLng(Microsoft.VisualBasic.Strings.Right(DTB04.Rows(DTB04.Rows.Count - 1).Item("DET_NUM_ORDRE"), 6) + 1)
-                    NEWORDRE = CInt(lastOrdree)
+                    NEWORDRE = CInt(Microsoft.VisualBasic.Strings.Right(DTB04.Rows(DTB04.Rows.Count - 1).Item("DET_NUM_ORDRE"), 6) + 1)
                 End If
                 ' The loop adds one before each row, so one is taken off here. With a last stored
                 ' number of 000041, NEWORDRE is 42 here and drops to 41, and the first imported
@@ -92,7 +88,6 @@ Partial Public Class frmImportExcel
                 ' fatal exit are already on disk.
                 JICT.Close()
                 NB_ADAPTATIONS = 0
-                i = 0
                 For i = 0 To (dtgvImportFromExcel.Rows.Count - 1)
                     '=>J'incrémente le numero d'ordre en boucle au fur et à mesure de l'exécution du code
                     NEWORDRE = NEWORDRE + 1

@@ -46,63 +46,50 @@ Partial Public Class frmImportExcel
     Function DEFINIR_OBJ_TYP(ByVal HONORAIRES_15 As Double, ByVal COMMISSION_15 As Double, ByVal COURTAGES_15 As Double, ByVal LOYERS_15 As Double, _
                              ByVal ACT_NON_COMM_15 As Double, ByVal HONORAIRES_5 As Double, ByVal JETONS_20 As Double, ByVal SALA_OCCAS_15 As Double, _
                              ByVal PLU_VAL_2_5 As Double, ByVal LOYER_HOTELS_5 As Double, ByVal ARTIST_CREAT_5 As Double, ByVal BUR_ETUD_EXPO_2_5 As Double) As String
-        Dim OBJ_TYP As String = ""
         If HONORAIRES_15 > 0 Then
-            OBJ_TYP = "1-A213"
-            Return OBJ_TYP
+            Return "1-A213"
         End If
         If COMMISSION_15 > 0 Then
-            OBJ_TYP = "2-A213"
-            Return OBJ_TYP
+            Return "2-A213"
         End If
         If COURTAGES_15 > 0 Then
-            OBJ_TYP = "3-A213"
-            Return OBJ_TYP
+            Return "3-A213"
         End If
         If LOYERS_15 > 0 Then
-            OBJ_TYP = "4-A213"
-            Return OBJ_TYP
+            Return "4-A213"
         End If
         If ACT_NON_COMM_15 > 0 Then
-            OBJ_TYP = "5-A213"
-            Return OBJ_TYP
+            Return "5-A213"
         End If
         'couleuur A214
         If HONORAIRES_5 > 0 Then
-            OBJ_TYP = "1-A214"
-            Return OBJ_TYP
+            Return "1-A214"
         End If
         'couleuur A215
         If JETONS_20 > 0 Then
-            OBJ_TYP = "1-A215"
-            Return OBJ_TYP
+            Return "1-A215"
         End If
         'couleuur A216
         If SALA_OCCAS_15 > 0 Then
-            OBJ_TYP = "1-A216"
-            Return OBJ_TYP
+            Return "1-A216"
         End If
         'couleuur A217
         If PLU_VAL_2_5 > 0 Then
-            OBJ_TYP = "5-A217"
-            Return OBJ_TYP
+            Return "5-A217"
         End If
         'couleuur A218
         If LOYER_HOTELS_5 > 0 Then
-            OBJ_TYP = "4-A218"
-            Return OBJ_TYP
+            Return "4-A218"
         End If
         'couleuur A219
         If ARTIST_CREAT_5 > 0 Then
-            OBJ_TYP = "5-A219"
-            Return OBJ_TYP
+            Return "5-A219"
         End If
         'couleuur A220
         If BUR_ETUD_EXPO_2_5 > 0 Then
-            OBJ_TYP = "1-A220"
-            Return OBJ_TYP
+            Return "1-A220"
         End If
-        Return OBJ_TYP
+        Return ""
     End Function
 
     Private Sub dtgvImportFromExcel_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgvImportFromExcel.CellContentClick
@@ -113,7 +100,6 @@ Partial Public Class frmImportExcel
         Try
             Dim Excel_Process As New ProcessStartInfo
             Excel_Process.WindowStyle = ProcessWindowStyle.Hidden
-            Dim PATH As String = ANNEXE
             ' The template is looked up under the current user's roaming ApplicationData folder.
             ' If the file is missing, Process.Start throws, and the catch below shows the message.
             Excel_Process.FileName = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\Quanelor Consult\Quanelor Vte Susp\Templates\Modèle VSP.xlt"

@@ -96,7 +96,7 @@ Partial Public Class frmSaisieTrimestre
 
                     '----- Debut de l'écriture dans le fichier texte ----------------
                     ' CreateText overwrites a file of the same name if one already exists.
-                    b = IO.File.CreateText(SaveFileDialog1.FileName.ToString)
+                    b = IO.File.CreateText(SaveFileDialog1.FileName)
                     '------------------------ ENREGISTREMENT DONNEES -----------------------------------------------------------
 
                     DR_Rs_temp = Table_Rs_Temp.Rows(0)
@@ -105,8 +105,8 @@ Partial Public Class frmSaisieTrimestre
                     ' field keeps a fixed length whatever the stored value.
                     UN_TEXTE_MODELE = _
                     "EF" & Strings.Right("0000000" & DR_Rs_temp("STE_MAT_MATRICULE"), 7) & DR_Rs_temp("STE_MAT_CLEF") & DR_Rs_temp("STE_MAT_CATEG") & DR_Rs_temp("STE_MAT_ETAB") & _
-                    CStr(My.Settings.lblExercice_En_Cours) & _
-                    CStr(TRIMESTRE_FRM) & _
+                    My.Settings.lblExercice_En_Cours & _
+                    TRIMESTRE_FRM & _
                     Strings.Left((DR_Rs_temp("STE_RAISON") & "                                                                                                                         "), 40) & _
                     Strings.Left((DR_Rs_temp("STE_ACTIVITE") & "                                                                                                                         "), 40) & _
                     Strings.Left((DR_Rs_temp("STE_AD_VILLE") & "                                                                                                                         "), 40) & _
@@ -198,7 +198,7 @@ Partial Public Class frmSaisieTrimestre
                         '*************************************************************************************
 
                         UN_TEXTE_MODELE = "DF" & Strings.Right("0000000" & DR_Rs_temp("STE_MAT_MATRICULE"), 7) & DR_Rs_temp("STE_MAT_CLEF") & DR_Rs_temp("STE_MAT_CATEG") & DR_Rs_temp("STE_MAT_ETAB") & _
-                                               CStr(My.Settings.lblExercice_En_Cours) & CStr(TRIMESTRE_FRM) & _
+                                               My.Settings.lblExercice_En_Cours & TRIMESTRE_FRM & _
                                                Strings.Right("000000" & DR_Rs_temp("DET_NUM_ORDRE"), 6) & _
                                                Strings.Left((DR_Rs_temp("DET_FACTURE_NUM") & "                    "), 20) & _
                                                DS & DR_Rs_temp("DET_IDENT_TYPE") & IT_CLIENT_IDENT & _
@@ -263,8 +263,8 @@ Partial Public Class frmSaisieTrimestre
                     '-----------------------
 
                     UN_TEXTE_MODELE = "TF" & Strings.Right("0000000" & DR_Rs_temp("STE_MAT_MATRICULE"), 7) & DR_Rs_temp("STE_MAT_CLEF") & DR_Rs_temp("STE_MAT_CATEG") & DR_Rs_temp("STE_MAT_ETAB") & _
-                                        CStr(My.Settings.lblExercice_En_Cours) & _
-                                        CStr(TRIMESTRE_FRM) & _
+                                        My.Settings.lblExercice_En_Cours & _
+                                        TRIMESTRE_FRM & _
                                         Strings.Right("000000" & CStr(Nbr_Enreg), 6) & _
                                         Strings.Left("                                                                                                                                                                                                                                                                                                            ", 230) & _
                                         Mnt_HTVA & Taux_FODEC & Mnt_FODEC & Taux_DC & Mnt_DC & Taux_TVA & Mnt_TVA
@@ -321,11 +321,11 @@ Partial Public Class frmSaisieTrimestre
 
     Private Sub dtpDateFacture_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDateFacture.ValueChanged
         ' When the box is checked the authorisation date may not be later than the invoice date;
-        ' unchecked, the limit goes back to 12/31/9998, the latest date a DateTimePicker accepts.
+        ' unchecked, the limit goes back to the latest date a DateTimePicker accepts.
         If chkTestDateAutorisation.Checked Then
             dtpDateAutoris.MaxDate = dtpDateFacture.Value
         Else
-            dtpDateAutoris.MaxDate = #12/31/9998#
+            dtpDateAutoris.MaxDate = DateTimePicker.MaximumDateTime
         End If
     End Sub
 

@@ -8,10 +8,9 @@ Partial Public Class frmSaisieTrimestre
         DTS03 = ConnexionBDD.DTS(My.Settings.lblPathMDB, "_003_DETAILS_ANNEXES", "DET_DOSSIER", "=", My.Settings.lblCodeDossier, "DET_EXERCICE", "=", My.Settings.lblExercice_En_Cours, "DET_ANNEXE", "=", "SUS", "DET_TRIMESTRE", "=", TRIMESTRE_FRM, "DET_NUM_ORDRE", "=", Me.txtNumOrdre.Text, Nothing, Nothing, False, Nothing, Nothing, False)
         Dim TBL03 As DataTable = DTS03.Tables("_003_DETAILS_ANNEXES")
         Dim DR03 As DataRow
-        Dim i03 As Integer = 0
         ' Zero rows means no saved line has this order number in this file, year, "SUS" annex and
         ' quarter, so the form switches to add mode with blank defaults.
-        If i03 > TBL03.Rows.Count - 1 Then
+        If TBL03.Rows.Count = 0 Then
             Me.btnValider.Text = "&Ajouter"
             Me.btnAnnuler.Text = "&Quitter"
             Me.txtBenefRaison.Text = ""
@@ -121,10 +120,7 @@ Partial Public Class frmSaisieTrimestre
                     For i = Me.dtgvDétails.SelectedRows.Count - 1 To 0 Step -1
                         ' Hidden rows are skipped even when they are selected.
                         If Me.dtgvDétails.SelectedRows(i).Visible = True Then
-                            Dim NumOrdre As Integer
-                            NumOrdre = Me.dtgvDétails.SelectedRows(i).Index
-                            Dim NumOrd As String
-                            NumOrd = Me.dtgvDétails.Item(4, NumOrdre).Value
+                            Dim NumOrd As String = Me.dtgvDétails.Item(4, Me.dtgvDétails.SelectedRows(i).Index).Value
                             ConnexionBDD.SUPPRIMER_ENREGISTREMENT_DE_DATASET(My.Settings.lblPathMDB, "_003_DETAILS_ANNEXES", "DET_DOSSIER", "=", My.Settings.lblCodeDossier, "DET_EXERCICE", "=", My.Settings.lblExercice_En_Cours, "DET_ANNEXE", "=", "SUS", "DET_TRIMESTRE", "=", TRIMESTRE_FRM, "DET_NUM_ORDRE", "=", NumOrd, Nothing, Nothing, False, Nothing, Nothing, False)
                         End If
                     Next i
@@ -142,8 +138,7 @@ Partial Public Class frmSaisieTrimestre
             ' dataset bound to the grid.
             DTS06 = ConnexionBDD.DTS(My.Settings.lblPathMDB, MATABLE, "DET_DOSSIER", "=", My.Settings.lblCodeDossier, "DET_EXERCICE", "=", My.Settings.lblExercice_En_Cours, "DET_ANNEXE", "=", "SUS", "DET_TRIMESTRE", "=", TRIMESTRE_FRM, Nothing, Nothing, Nothing, Nothing, Nothing, False, Nothing, Nothing, False)
             Dim TBL06 As DataTable = DTS06.Tables(MATABLE)
-            Dim i06 As Integer = 0
-            If i06 > TBL06.Rows.Count - 1 Then
+            If TBL06.Rows.Count = 0 Then
                 ' Setting the number fires TextChanged, which resets the form to add mode for the
                 ' proposed line.
                 Me.txtNumOrdre.Text = "000001"
@@ -224,7 +219,7 @@ Partial Public Class frmSaisieTrimestre
                     Me.txtBenefIdentifiant.Text = CDbl(Me.txtBenefIdentifiant.Text)
                     Me.txtBenefIdentifiant.Text = Strings.Right("0000000" & Me.txtBenefIdentifiant.Text, 7)
                 Catch ex As Exception
-                    Me.txtBenefIdentifiant.Text = Strings.Right("0000000", 7)
+                    Me.txtBenefIdentifiant.Text = "0000000"
 
                 End Try
 
@@ -233,7 +228,7 @@ Partial Public Class frmSaisieTrimestre
                     Me.txtBenefIdentifiant.Text = CDbl(Me.txtBenefIdentifiant.Text)
                     Me.txtBenefIdentifiant.Text = Strings.Right("00000000" & Me.txtBenefIdentifiant.Text, 8)
                 Catch ex As Exception
-                    Me.txtBenefIdentifiant.Text = Strings.Right("00000000", 8)
+                    Me.txtBenefIdentifiant.Text = "00000000"
 
                 End Try
             Case Else

@@ -126,22 +126,17 @@ Partial Public Class frmSaisieTrimestre
         DTS06 = DTS(My.Settings.lblPathMDB, MATABLE, "DET_DOSSIER", "=", My.Settings.lblCodeDossier, "DET_EXERCICE", "=", My.Settings.lblExercice_En_Cours, "DET_ANNEXE", "=", "SUS", "DET_TRIMESTRE", "=", TRIMESTRE_FRM, vbNullString, vbNullString, vbNullString, vbNullString, vbNullString, False, vbNullString, vbNullString, False)
         Dim MATBL As DataTable = DTS06.Tables(MATABLE)
         '
-        For i As Integer = 0 To MATBL.Rows.Count
-            '
-            If i > MATBL.Rows.Count - 1 Then
-                ' Reached only when the table is empty. The loop always exits on its first pass,
-                ' so i is 0 against a bound of -1, and numbering starts at "000001".
-                txtNumOrdre.Text = "000001"
-            Else
-                ' The last row returned is taken as the latest entry: its rightmost six characters
-                ' are read as a number and one is added. For example, "000041" becomes 42 and is
-                ' shown as "000042". If those characters are not numeric, CDbl throws. A value of
-                ' 999999 gives 1000000, which is cut back to "000000".
-                Dim iORD As Long = (CDbl(Strings.Right(MATBL.Rows(MATBL.Rows.Count - 1)!DET_NUM_ORDRE, 6)) + 1)
-                txtNumOrdre.Text = Strings.Right(vbNullString & "000000" & iORD, 6)
-            End If
-            Exit For
-        Next
+        If MATBL.Rows.Count = 0 Then
+            ' An empty quarter starts numbering at "000001".
+            txtNumOrdre.Text = "000001"
+        Else
+            ' The last row returned is taken as the latest entry: its rightmost six characters
+            ' are read as a number and one is added. For example, "000041" becomes 42 and is
+            ' shown as "000042". If those characters are not numeric, CDbl throws. A value of
+            ' 999999 gives 1000000, which is cut back to "000000".
+            Dim iORD As Long = (CDbl(Strings.Right(MATBL.Rows(MATBL.Rows.Count - 1)!DET_NUM_ORDRE, 6)) + 1)
+            txtNumOrdre.Text = Strings.Right("000000" & iORD, 6)
+        End If
         ' APPLICATION MISE EN FORME BOUTONS ET BEEP
         For Each ctrl In Me.Controls
             If TypeOf ctrl Is Button Then MSF_BUTT_DEFAULT(ctrl)
@@ -211,18 +206,14 @@ Partial Public Class frmSaisieTrimestre
             DTS06 = DTS(My.Settings.lblPathMDB, MATABLE, "DET_DOSSIER", "=", My.Settings.lblCodeDossier, "DET_EXERCICE", "=", My.Settings.lblExercice_En_Cours, "DET_ANNEXE", "=", "SUS", "DET_TRIMESTRE", "=", TRIMESTRE_FRM, vbNullString, vbNullString, vbNullString, vbNullString, vbNullString, False, vbNullString, vbNullString, False)
             Dim MATBL As DataTable = DTS06.Tables(MATABLE)
             '
-            For i As Integer = 0 To MATBL.Rows.Count
-                '
-                If i > MATBL.Rows.Count - 1 Then
-                    txtNumOrdre.Text = "000001"
-                Else
-                    ' Same rule as at load: the last row's six-digit order plus one, left-padded
-                    ' with zeros.
-                    Dim iORD As Long = (CDbl(Strings.Right(MATBL.Rows(MATBL.Rows.Count - 1)!DET_NUM_ORDRE, 6)) + 1)
-                    txtNumOrdre.Text = Strings.Right(vbNullString & "000000" & iORD, 6)
-                End If
-                Exit For
-            Next
+            If MATBL.Rows.Count = 0 Then
+                txtNumOrdre.Text = "000001"
+            Else
+                ' Same rule as at load: the last row's six-digit order plus one, left-padded
+                ' with zeros.
+                Dim iORD As Long = (CDbl(Strings.Right(MATBL.Rows(MATBL.Rows.Count - 1)!DET_NUM_ORDRE, 6)) + 1)
+                txtNumOrdre.Text = Strings.Right("000000" & iORD, 6)
+            End If
             ' The first click resets the proposed number and turns the button into Quitter. The
             ' next click closes the form.
             btnAnnuler.Text = "&Quitter"
