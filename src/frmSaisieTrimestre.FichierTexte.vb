@@ -87,7 +87,7 @@ Partial Public Class frmSaisieTrimestre
             '-----------------------------------------------------------------------------------------------------
 
             ' Declared outside the Try so that the Catch closes a file left open by an error.
-            Dim b As IO.StreamWriter = Nothing
+            Dim FICHIER_TEXTE As IO.StreamWriter = Nothing
             Try
                 ' It stays -1 until the detail loop starts, so an error raised by the dialog, file
                 ' creation or the header is reported without a record number.
@@ -96,7 +96,7 @@ Partial Public Class frmSaisieTrimestre
 
                     '----- Debut de l'écriture dans le fichier texte ----------------
                     ' CreateText overwrites a file of the same name if one already exists.
-                    b = IO.File.CreateText(SaveFileDialog1.FileName)
+                    FICHIER_TEXTE = IO.File.CreateText(SaveFileDialog1.FileName)
                     '------------------------ ENREGISTREMENT DONNEES -----------------------------------------------------------
 
                     DR_Rs_temp = Table_Rs_Temp.Rows(0)
@@ -115,7 +115,7 @@ Partial Public Class frmSaisieTrimestre
                     Strings.Right("0000" & DR_Rs_temp("STE_AD_CODE_POSTAL"), 4) & _
                     Strings.Left("                                                                                                                                                                 ", 111)
                     '--------------------------------------------------------------------------
-                    b.WriteLine(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
+                    FICHIER_TEXTE.WriteLine(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
                     '--------------------------------------------------------------------------
                     Total_MntHTVA = 0
                     Total_MntFODEC = 0
@@ -207,7 +207,7 @@ Partial Public Class frmSaisieTrimestre
                                                Strings.Left((DR_Rs_temp("DET_AUTORISATION_NUM") & "                    "), 20) & DA & _
                                                Mnt_HTVA & Taux_FODEC & Mnt_FODEC & Taux_DC & Mnt_DC & Taux_TVA & Mnt_TVA
                         '--------------------------------------------------------------------------
-                        b.WriteLine(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
+                        FICHIER_TEXTE.WriteLine(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
                         '--------------------------------------------------------------------------
                     Next
 
@@ -271,8 +271,8 @@ Partial Public Class frmSaisieTrimestre
 
                     ' The totals line is written without a trailing line break, so the file ends
                     ' on the last character of the TF record.
-                    b.Write(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
-                    b.Close()
+                    FICHIER_TEXTE.Write(UN_TEXTE_MODELE)   'ecriture de l'enregistrement dans le fichier texte
+                    FICHIER_TEXTE.Close()
                     '-----------------------  fin d ecrire dans le fichier --------------------------
 
                     MsgBox("Votre fichier " & NOM_FICH_TXT & " a été généré avec succès.", MsgBoxStyle.Information)
@@ -305,7 +305,7 @@ Partial Public Class frmSaisieTrimestre
                 End If
             Catch ex As Exception
                 '------- AFFICHER LE NUMERO DU MESSAGE D'ERREUR ET SON LIBELE ---------
-                If b IsNot Nothing Then b.Close()
+                If FICHIER_TEXTE IsNot Nothing Then FICHIER_TEXTE.Close()
                 If It = -1 Then
                     MsgBox(ex.Message)
                 Else
